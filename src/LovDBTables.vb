@@ -1,0 +1,115 @@
+''' <summary>
+''' Lookup field over database tables. Typed keys never reach the box, so its text only changes
+''' through the lookup or these properties. mText and mTag follow its Text and Tag.
+''' </summary>
+Public Class LovDBTables
+#Region " DECLARATIONS & PROPERTIES OF USER CONTROL"
+    Private MultipleSelection As Boolean
+
+#End Region
+#Region " TEXT"
+#Region " EVENT DECLARATIONS"
+    Public Event GAL_Validated()
+#End Region
+    'Procedure to display user selected text
+    Dim mText As String
+    'Procedure to return user selected text
+    Dim mTag As String
+#Region "GAL_Text Property"
+    Property GAL_Text() As String
+        Get
+            'Property returns the code and name of the selected text.
+            Return mText
+        End Get
+        Set(ByVal Value As String)
+            ' A blank value fires TextChanged, which also clears the codes.
+            mText = Value
+            Me.txtDBTables.Text = Value
+        End Set
+
+    End Property
+#End Region
+#Region "GAL_ClearData Property"
+    Public Sub GAL_ClearData()
+        mText = ""
+        mTag = ""
+        txtDBTables.Text = ""
+        ' Cleared here as well, because no TextChanged fires when the box is already empty.
+        txtDBTables.Tag = ""
+    End Sub
+#End Region
+#Region "GAL_Tag Property"
+    Property GAL_Tag() As String
+        Get
+            'Property returns the selected text.
+            Return mTag
+        End Get
+        Set(ByVal Value As String)
+            mTag = Value
+            Me.txtDBTables.Tag = Value
+        End Set
+
+    End Property
+#End Region
+#End Region
+#Region " USER CONTROL PROPERTY"
+#Region "GAL_MultipleSelection Property"
+    Public Property GAL_MultipleSelection() As Boolean
+        Get
+            Return MultipleSelection
+        End Get
+        Set(ByVal value As Boolean)
+            MultipleSelection = value
+        End Set
+    End Property
+#End Region
+
+
+#End Region
+#Region " CONTROL EVENTS"
+#Region "txtDBTables_Validated Event"
+    Public Sub txtDBTables_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDBTables.Validated
+        RaiseEvent GAL_Validated()
+    End Sub
+#End Region
+#Region "txtDBTables_KeyPress Event"
+    Private Sub txtDBTables_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDBTables.KeyPress
+        ' Any key except Enter, Backspace included, opens the lookup with that key. Blanking
+        ' KeyChar keeps the key out of the box.
+        If Asc(e.KeyChar) <> Keys.Enter Then
+            Call SendDataFunction(GAL_MultipleSelection, e.KeyChar)
+            e.KeyChar = Chr(0)
+        End If
+    End Sub
+#End Region
+#Region "txtDBTables_TextChanged Event"
+    Private Sub txtDBTables_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDBTables.TextChanged
+        ' Only blank or whitespace-only text clears the cached text and codes. Any other change
+        ' leaves them as they were.
+        If Not Trim(txtDBTables.Text) = "" Then Exit Sub
+        txtDBTables.Tag = ""
+        mText = ""
+        mTag = ""
+    End Sub
+#End Region
+#Region "btnElps_Click Event"
+    Private Sub btnElps_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnElps.Click
+        ' Chr(0) means no key was typed.
+        Call SendDataFunction(GAL_MultipleSelection, Chr(0))
+    End Sub
+#End Region
+#End Region
+#Region "SendDataFunction Function"
+    Private Sub SendDataFunction(ByVal MultiSelection As Boolean, ByVal xkc As Char)
+        If MultiSelection Then
+            Connection.comman_cls_obj.GALLovDBTables(frmLOV_DB_Tables.enmLovType.MULTIPLE, txtDBTables, xkc)
+        Else
+            Connection.comman_cls_obj.GALLovDBTables(frmLOV_DB_Tables.enmLovType.SINGLES, txtDBTables, xkc)
+        End If
+        ' Read back after the lookup so the cached values match what the box now shows.
+        mText = txtDBTables.Text
+        mTag = CStr(txtDBTables.Tag)
+    End Sub
+#End Region
+
+End Class
