@@ -152,6 +152,102 @@ Public Class DataGridViewMaskedEditCell
 
 End Class
 
+Public Class DataGridViewMaskedEditColumn
+    Inherits DataGridViewColumn
+
+    Public Mask As String = ""
+    Public PromptChar As Char = "_"c
+    Public ValidatingType As Type
+
+    Public Sub New()
+        MyBase.New(New DataGridViewMaskedEditCell())
+    End Sub
+End Class
+
+Public Class MaskedEditEditingControl
+    Inherits MaskedTextBox
+    Implements IDataGridViewEditingControl
+
+    Private pGrid As DataGridView
+    Private pRowIndex As Integer
+    Private pChanged As Boolean
+
+    Public Property EditingControlDataGridView() As DataGridView Implements IDataGridViewEditingControl.EditingControlDataGridView
+        Get
+            Return pGrid
+        End Get
+        Set(ByVal value As DataGridView)
+            pGrid = value
+        End Set
+    End Property
+
+    Public Property EditingControlFormattedValue() As Object Implements IDataGridViewEditingControl.EditingControlFormattedValue
+        Get
+            Return Me.Text
+        End Get
+        Set(ByVal value As Object)
+            Me.Text = Convert.ToString(value)
+        End Set
+    End Property
+
+    Public Property EditingControlRowIndex() As Integer Implements IDataGridViewEditingControl.EditingControlRowIndex
+        Get
+            Return pRowIndex
+        End Get
+        Set(ByVal value As Integer)
+            pRowIndex = value
+        End Set
+    End Property
+
+    Public Property EditingControlValueChanged() As Boolean Implements IDataGridViewEditingControl.EditingControlValueChanged
+        Get
+            Return pChanged
+        End Get
+        Set(ByVal value As Boolean)
+            pChanged = value
+        End Set
+    End Property
+
+    Public ReadOnly Property EditingPanelCursor() As Cursor Implements IDataGridViewEditingControl.EditingPanelCursor
+        Get
+            Return MyBase.Cursor
+        End Get
+    End Property
+
+    Public ReadOnly Property RepositionEditingControlOnValueChange() As Boolean Implements IDataGridViewEditingControl.RepositionEditingControlOnValueChange
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public Sub ApplyCellStyleToEditingControl(ByVal dataGridViewCellStyle As DataGridViewCellStyle) Implements IDataGridViewEditingControl.ApplyCellStyleToEditingControl
+        Me.Font = dataGridViewCellStyle.Font
+    End Sub
+
+    Public Function EditingControlWantsInputKey(ByVal key As Keys, ByVal dataGridViewWantsInputKey As Boolean) As Boolean Implements IDataGridViewEditingControl.EditingControlWantsInputKey
+        Select Case key And Keys.KeyCode
+            Case Keys.Left, Keys.Right, Keys.Home, Keys.End
+                Return True
+            Case Else
+                Return Not dataGridViewWantsInputKey
+        End Select
+    End Function
+
+    Public Function GetEditingControlFormattedValue(ByVal context As DataGridViewDataErrorContexts) As Object Implements IDataGridViewEditingControl.GetEditingControlFormattedValue
+        Return Me.Text
+    End Function
+
+    Public Sub PrepareEditingControlForEdit(ByVal selectAll As Boolean) Implements IDataGridViewEditingControl.PrepareEditingControlForEdit
+        If selectAll Then Me.SelectAll()
+    End Sub
+
+    Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+        pChanged = True
+        If pGrid IsNot Nothing Then pGrid.NotifyCurrentCellDirty(True)
+        MyBase.OnTextChanged(e)
+    End Sub
+End Class
+
 #Region "Export Functions"
 Public Class ExportGridToPdf
 

@@ -526,6 +526,66 @@ SaveGridError:
 
         Return vLines
     End Function
+    Public Function chk_Null_Value(ByVal vValue As Object, ByVal vType As String) As Object
+        ' A NULL gives "" for "S" and 0 for "N"; any other value comes back as it is.
+        If IsDBNull(vValue) OrElse IsNothing(vValue) Then
+            If vType = "N" Then Return 0 Else Return ""
+        End If
+        Return vValue
+    End Function
+    Public Sub connectionString(ByRef vConn As SqlConnection)
+        Connection.connectionString(vConn)
+    End Sub
+    Public Function Return_DataSet(ByVal vSql As String) As DataSet
+        connectionString(conn)
+        Return Connection.Return_DataSet(New SqlCommand(vSql, conn))
+    End Function
+    Public Function Return_DataSet_Conn(ByVal vCmd As SqlCommand) As DataSet
+        Return Connection.Return_DataSet(vCmd)
+    End Function
+    Public Function Execute_Scalar(ByVal vSql As String) As Object
+        connectionString(conn)
+        Return New SqlCommand(vSql, conn).ExecuteScalar()
+    End Function
+    Public Function Execute_Scalar_Conn(ByVal vCmd As SqlCommand, ByVal vSql As String) As Object
+        vCmd.CommandText = vSql
+        vCmd.CommandType = CommandType.Text
+        Return vCmd.ExecuteScalar()
+    End Function
+    Public Sub ExecuteNonQuery(ByVal vSql As String)
+        connectionString(conn)
+        ExecuteWithCommand(vSql, New SqlCommand("", conn))
+    End Sub
+    Public Sub ExecuteNonQuery_Conn(ByVal vCmd As SqlCommand, ByVal vSql As String)
+        ExecuteWithCommand(vSql, vCmd)
+    End Sub
+    ''' <summary>
+    ''' The next free value: the current maximum plus one, 1 on an empty table.
+    ''' </summary>
+    Public Function get_MaxID(ByVal tblName As String, ByVal fldName As String, ByVal WhereSql As String) As Long
+        Return Convert.ToInt64(Execute_Scalar("SELECT ISNULL(MAX(" & fldName & "),0) FROM " & tblName & " " & WhereSql)) + 1
+    End Function
+    Public Function get_MaxWithoutIncrement_Conn(ByVal tblName As String, ByVal fldName As String, ByVal vCmd As SqlCommand, ByVal WhereSql As String) As Long
+        Return GET_MAX_ID_CMD(tblName, fldName, WhereSql, vCmd)
+    End Function
+    ''' <summary>
+    ''' Empties the text boxes, check boxes and combo selections in the collection and in the
+    ''' controls inside it, such as the pickers.
+    ''' </summary>
+    Public Sub clear_all(ByVal vControls As Control.ControlCollection)
+        For Each ctl As Control In vControls
+            If TypeOf ctl Is TextBoxBase Then
+                ctl.Text = ""
+                ctl.Tag = ""
+            ElseIf TypeOf ctl Is CheckBox Then
+                CType(ctl, CheckBox).Checked = False
+            ElseIf TypeOf ctl Is ComboBox Then
+                CType(ctl, ComboBox).SelectedIndex = -1
+            ElseIf ctl.HasChildren Then
+                clear_all(ctl.Controls)
+            End If
+        Next
+    End Sub
     Public Sub galSendKeys()
 
         ' Moves focus to the next control in tab order, as if Tab were pressed.

@@ -8,7 +8,7 @@ Public Class frmScanDocuments
             Dim scan As New clsWiaScanner
             ' Replaces the previous scan's images, but listed entries stay, so the PDF gets pages
             ' from every scan since load.
-            imglst = scan.SingleScan
+            imglst = scan.MultipleScan
             For [string] As Integer = 0 To imglst.Images.Count - 1
                 ' Each key is later loaded as a file path by both the preview and the PDF save, so
                 ' keys must be image paths.
