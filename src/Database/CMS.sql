@@ -53,9 +53,7 @@ CREATE TABLE Users (
     MailFooter varchar(1000) NULL,
     PasswordChangedDate datetime NULL DEFAULT '2099-11-11',
     UserType varchar(50) NULL,
-    TestingAllow varchar(1) NULL DEFAULT 'N',
-    MailServer varchar(50) NULL,
-    EPassword varchar(100) NULL
+    TestingAllow varchar(1) NULL DEFAULT 'N'
 );
 GO
 
