@@ -134,6 +134,7 @@ CREATE TABLE MenuFavorites (
 );
 GO
 
+/* Saved column widths per form, grid and user (Comman_class.GetGridSettings / SaveGridSettings). */
 CREATE TABLE GridSettings (
     SNo int IDENTITY(1,1) PRIMARY KEY,
     FormName varchar(200) NULL,
@@ -145,6 +146,8 @@ CREATE TABLE GridSettings (
 );
 GO
 
+/* Column visibility per user and grid (Comman_class.GetGridPermissions); no rows = all
+   columns shown. The column "read" needs brackets: T-SQL does not take READ as a bare name. */
 CREATE TABLE GridPermissions (
     SNo int IDENTITY(1,1) PRIMARY KEY,
     UserID int NULL,
