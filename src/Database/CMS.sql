@@ -1,12 +1,11 @@
 /*
     CMS.sql - database script of ReturnManagement (tables, stored procedures, seed rows).
 
-    Run it in an empty database named CMS (the program connects with
-    "Data Source=.;Initial Catalog=CMS"), for example:
-        CREATE DATABASE CMS;          -- once, on the server
-        sqlcmd -S . -d CMS -i CMS.sql
+    Run it in an empty database named CMS, the database the program connects to
+    (Initial Catalog CMS): create the database once on the server, then run this file
+    in it, for example with sqlcmd -S . -d CMS -i CMS.sql
 
-    The script does not create or switch databases itself; it runs inside the current
+    The script does not create or switch databases itself: it runs inside the current
     database. Batches are separated by GO lines.
 
     Conventions the program relies on:
@@ -146,8 +145,8 @@ CREATE TABLE GridSettings (
 );
 GO
 
-/* Column visibility per user and grid (Comman_class.GetGridPermissions); no rows = all
-   columns shown. The column "read" needs brackets: T-SQL does not take READ as a bare name. */
+/* Column visibility per user and grid (Comman_class.GetGridPermissions), no rows = all
+   columns shown. The column named read needs brackets: T-SQL does not take READ as a bare name. */
 CREATE TABLE GridPermissions (
     SNo int IDENTITY(1,1) PRIMARY KEY,
     UserID int NULL,
@@ -220,7 +219,7 @@ CREATE TABLE BankMaster (
 );
 GO
 
-/* The bank picker's "add new" inserts into this table (frmLOV_BankMaster.SaveData). */
+/* The add-new button of the bank picker inserts into this table (frmLOV_BankMaster.SaveData). */
 CREATE TABLE BankNameMaster (
     SNo int IDENTITY(1,1) PRIMARY KEY,
     Name varchar(200) NULL
@@ -292,7 +291,7 @@ GO
 
 /* The return schedule of each assessee: one row per return and due date. A row
    is billed once InvoiceID / InvoiceDetailID point at a sale invoice (0 = unbilled),
-   and filed once AcknowladgeNo is not ''. */
+   and filed once AcknowladgeNo is not empty. */
 CREATE TABLE CompanyReturnDetails (
     SNo int IDENTITY(1,1) PRIMARY KEY,
     CompID int NULL,
@@ -309,14 +308,14 @@ CREATE TABLE CompanyReturnDetails (
 );
 GO
 
-/* Left-joined on CompanyID by the pending lists; nothing in the program writes it. */
+/* Left-joined on CompanyID by the pending lists, nothing in the program writes it. */
 CREATE TABLE ReturnDetails (
     SNo int IDENTITY(1,1) PRIMARY KEY,
     CompanyID int NULL
 );
 GO
 
-/* The address list of the e-mail sender's F2 picker (frmListofValues "Accounts", field Email). */
+/* The address list of the F2 picker of the e-mail sender (frmListofValues on Accounts, field Email). */
 CREATE TABLE Accounts (
     AccID int IDENTITY(1,1) PRIMARY KEY,
     AccName varchar(200) NULL,
@@ -383,7 +382,7 @@ CREATE TABLE InvoiceMaster (
 );
 GO
 
-/* Invoice lines: SNo is the InvoiceMaster key, DetailID the line's own key. */
+/* Invoice lines: SNo is the InvoiceMaster key, DetailID the key of the line. */
 CREATE TABLE InvoiceDetails (
     DetailID int IDENTITY(1,1) PRIMARY KEY,
     SNo int NULL,
@@ -416,7 +415,7 @@ CREATE TABLE ReceiptMaster (
 GO
 
 /* The receipt voucher screen proposes its next number from MAX(VoucherNo) of this
-   table (frmReceiptVoucher.Clear_Fields); the vouchers themselves go to ReceiptMaster. */
+   table (frmReceiptVoucher.Clear_Fields), the vouchers themselves go to ReceiptMaster. */
 CREATE TABLE ReceiptVoucher (
     SNo int IDENTITY(1,1) PRIMARY KEY,
     VoucherNo int NULL
@@ -427,7 +426,7 @@ GO
 /* Stored procedures                                                     */
 /* ===================================================================== */
 
-/* frmAdvanceTaxEntry.cmdSave_Click; @Sno = 0 for a company with no row for the year. */
+/* frmAdvanceTaxEntry.cmdSave_Click, key 0 for a company with no row for the year. */
 CREATE PROCEDURE AdvanceTaxDetails_InsertUpdate
     @Sno int,
     @CompanyID int,
@@ -520,7 +519,7 @@ BEGIN
 END
 GO
 
-/* frmBankMaster.cmdSave_Click; @Sno = 0 inserts. */
+/* frmBankMaster.cmdSave_Click, key 0 inserts. */
 CREATE PROCEDURE BankMaster_InsertUpdate
     @Sno int,
     @Name varchar(200),
@@ -560,7 +559,7 @@ BEGIN
 END
 GO
 
-/* frmCompanyMaster.cmdSave_Click; @Sno = 0 inserts. */
+/* frmCompanyMaster.cmdSave_Click, key 0 inserts. */
 CREATE PROCEDURE CompanyMaster_InsertUpdate
     @Sno int,
     @GroupID int,
@@ -656,8 +655,8 @@ BEGIN
 END
 GO
 
-/* frmCompanyMaster.cmdSave_Click (one call per ticked return, @Sno = the row's key or 0)
-   and frmPendingList.grd_CellMouseClick (next period's row, @Sno = 0). The billing
+/* frmCompanyMaster.cmdSave_Click (one call per ticked return, key of the row or 0)
+   and frmPendingList.grd_CellMouseClick (row of the next period, key 0). The billing
    columns InvoiceID / InvoiceDetailID are set only by the sale invoice. */
 CREATE PROCEDURE CompanyReturnDetails_InsertUpdate
     @Sno int,
@@ -697,8 +696,8 @@ BEGIN
 END
 GO
 
-/* frmSaleInvoice.cmdSave_Click through cls_InvoiceMaster.Insert_Update; @SNo = 0 inserts;
-   @ScopeID returns the invoice's key. */
+/* frmSaleInvoice.cmdSave_Click through cls_InvoiceMaster.Insert_Update, key 0 inserts,
+   ScopeID returns the key of the invoice. */
 CREATE PROCEDURE InvoiceMaster_InsertUpdate
     @SNo int,
     @InvoiceNo int,
@@ -745,7 +744,7 @@ END
 GO
 
 /* frmSaleInvoice.cmdSave_Click through cls_InvoiceDetails.Insert_Update, once per line with
-   @DetailID = 0; @ScopeID returns the line's DetailID. */
+   DetailID 0, ScopeID returns the DetailID of the new line. */
 CREATE PROCEDURE InvoiceDetails_InsertUpdate
     @SNo int,
     @CompID int,
@@ -781,8 +780,8 @@ BEGIN
 END
 GO
 
-/* frmReceiptVoucher.cmdSave_Click through cls_ReceiptVoucher.Insert_Update; @SNo = 0 inserts.
-   The screen never fills @Narration, so it has a default. */
+/* frmReceiptVoucher.cmdSave_Click through cls_ReceiptVoucher.Insert_Update, key 0 inserts.
+   The screen never fills Narration, so that parameter has a default. */
 CREATE PROCEDURE ReceiptMaster_InsertUpdate
     @SNo int,
     @VoucherNo int,
@@ -832,7 +831,7 @@ BEGIN
 END
 GO
 
-/* frmReturnTypeMaster.cmdSave_Click; @Sno = 0 inserts. */
+/* frmReturnTypeMaster.cmdSave_Click, key 0 inserts. */
 CREATE PROCEDURE ReturnTypeMaster_InsertUpdate
     @Sno int,
     @ReturnName varchar(200),
@@ -1050,7 +1049,7 @@ GO
 
 /* Menu tree. On an empty table the identity gives the areas MenuMasterID 1 to 4
    (ParentID 0, ObjectLevel 0) and the screens 5 to 28 (ObjectLevel 1). ObjectName is the
-   form's class name; mdiNew opens ReturnManagement.<ObjectName>. */
+   class name of the form: mdiNew opens ReturnManagement.ObjectName by reflection. */
 INSERT INTO MenuMaster (MenuName, ObjectName, ParentID, ObjectLevel, ObjectIndex) VALUES ('Masters', '', 0, 0, 0);
 INSERT INTO MenuMaster (MenuName, ObjectName, ParentID, ObjectLevel, ObjectIndex) VALUES ('Lists', '', 0, 0, 1);
 INSERT INTO MenuMaster (MenuName, ObjectName, ParentID, ObjectLevel, ObjectIndex) VALUES ('Entries', '', 0, 0, 2);
@@ -1089,9 +1088,9 @@ INSERT INTO MenuMaster (MenuName, ObjectName, ParentID, ObjectLevel, ObjectIndex
 INSERT INTO MenuMaster (MenuName, ObjectName, ParentID, ObjectLevel, ObjectIndex) VALUES ('Scan Documents', 'frmScanDocuments', 4, 1, 2);
 GO
 
-/* Every right on every menu row for user 1. FormName is what FormPermissions /
-   GetFormPermission look up (the form's Name); the menu search box and other users' trees
-   read DisplayAllow. */
+/* Every right on every menu row for user 1. FormName is what FormPermissions and
+   GetFormPermission look up (the Name of the form), the menu search box and the trees of
+   other users read DisplayAllow. */
 INSERT INTO UserManagement (UserID, FormCaption, AddAllow, EditAllow, EditBeforePrintAllow, DeleteAllow, DeleteBeforePrintAllow, DisplayAllow, FormName, AllowUserID, MenuMasterID) VALUES (1, 'Masters', 'Y', 'Y', 'Y', 'Y', 'Y', 'Y', '', 1, 1);
 INSERT INTO UserManagement (UserID, FormCaption, AddAllow, EditAllow, EditBeforePrintAllow, DeleteAllow, DeleteBeforePrintAllow, DisplayAllow, FormName, AllowUserID, MenuMasterID) VALUES (1, 'Lists', 'Y', 'Y', 'Y', 'Y', 'Y', 'Y', '', 1, 2);
 INSERT INTO UserManagement (UserID, FormCaption, AddAllow, EditAllow, EditBeforePrintAllow, DeleteAllow, DeleteBeforePrintAllow, DisplayAllow, FormName, AllowUserID, MenuMasterID) VALUES (1, 'Entries', 'Y', 'Y', 'Y', 'Y', 'Y', 'Y', '', 1, 3);
