@@ -9,12 +9,12 @@
     database. Batches are separated by GO lines.
 
     Conventions the program relies on:
-      - Keys are int IDENTITY(1,1); most tables call their key SNo (Users: SNo,
-        MenuMaster: MenuMasterID, DepartmentMaster: ID, FinancialYearMaster: YearID,
-        InvoiceDetails: DetailID).
-      - A datetime in year 2099 means "no date" on the screens; a datetime of
-        1900-01-01 ('' converted by ISNULL) also means "no date".
-      - Rights and flags are 'Y' / 'N' in varchar(1) columns.
+      - Keys are int IDENTITY(1,1). Most tables call their key SNo, the others are
+        MenuMaster.MenuMasterID, DepartmentMaster.ID, FinancialYearMaster.YearID and
+        InvoiceDetails.DetailID.
+      - A datetime in year 2099 means no date on the screens, and so does 1900-01-01
+        (an empty string converted by ISNULL).
+      - Rights and flags are Y or N in varchar(1) columns.
     Sign in with user name admin, password admin (user type SUPERADMIN).
 */
 
@@ -866,7 +866,7 @@ BEGIN
 END
 GO
 
-/* frmUserMaster.cmdSave_Click through cls_users.Insert_Update (no @SNo for a new user). */
+/* frmUserMaster.cmdSave_Click through cls_users.Insert_Update (no key parameter for a new user). */
 CREATE PROCEDURE Users_Insert
     @UserName varchar(100),
     @Password varchar(100),
