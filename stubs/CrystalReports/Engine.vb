@@ -20,14 +20,14 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Private _dataSource As Object
 
         ''' <summary>The layout file named to Load; it is only recorded, never opened.</summary>
-        Public ReadOnly Property FileName As String
+        Friend ReadOnly Property FileName As String
             Get
                 Return _fileName
             End Get
         End Property
 
         ''' <summary>The DataTable or DataSet last given to SetDataSource, as it was given.</summary>
-        Public ReadOnly Property DataSource As Object
+        Friend ReadOnly Property DataSource As Object
             Get
                 Return _dataSource
             End Get
@@ -165,7 +165,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
     End Class
 
     Public Class Sections
-        Implements IEnumerable(Of Section)
 
         Private ReadOnly _items As New List(Of Section)
 
@@ -174,24 +173,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 Return _items(index)
             End Get
         End Property
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _items.Count
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator(Of Section) Implements IEnumerable(Of Section).GetEnumerator
-            Return _items.GetEnumerator()
-        End Function
-
-        Private Function GetEnumeratorUntyped() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _items.GetEnumerator()
-        End Function
     End Class
 
+    ''' <summary>A part of a layout; none is ever made here.</summary>
     Public Class Section
-        Public Property Name As String = ""
+        Friend Sub New()
+        End Sub
     End Class
 
 End Namespace

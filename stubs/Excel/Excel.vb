@@ -199,7 +199,7 @@ Namespace Microsoft.Office.Interop.Excel
             _name = name
         End Sub
 
-        Public ReadOnly Property Name As String
+        Friend ReadOnly Property Name As String
             Get
                 Return _name
             End Get

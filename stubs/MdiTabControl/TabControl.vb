@@ -264,7 +264,7 @@ Namespace MdiTabControl
         End Sub
 
         ''' <summary>The form this page hosts.</summary>
-        Public ReadOnly Property Form As Form
+        Friend ReadOnly Property Form As Form
             Get
                 Return _form
             End Get

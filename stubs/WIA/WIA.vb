@@ -82,9 +82,11 @@ Namespace WIA
     Public Class [Property]
         Private ReadOnly _name As String
 
+        Private ReadOnly _value As Object
+
         Friend Sub New(ByVal name As String, ByVal value As Object)
             _name = name
-            Me.Value = value
+            _value = value
         End Sub
 
         Public ReadOnly Property Name As String
@@ -93,12 +95,16 @@ Namespace WIA
             End Get
         End Property
 
-        Public Property Value As Object
+        Public ReadOnly Property Value As Object
+            Get
+                Return _value
+            End Get
+        End Property
     End Class
 
     ''' <summary>A connected scanner: one item (its feeder), numbered 1.</summary>
     Public Class Device
-        Public Const PagesPerConnection As Integer = 2
+        Friend Const PagesPerConnection As Integer = 2
 
         Private ReadOnly _items As Items
 
