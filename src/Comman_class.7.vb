@@ -287,7 +287,7 @@ Public Class ExportGridToPdf
         pdfTable.DefaultCell.BorderWidth = 1
         pdfTable.LockedWidth = True
 
-        Dim fnt As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.FontFamily.HELVETICA, 9, iTextSharp.text.Font.BOLD, BaseColor.BLACK)
+        Dim fnt As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.HELVETICA, 9, iTextSharp.text.Font.BOLD, BaseColor.BLACK)
         For Each column As DataGridViewColumn In vGrd.Columns
             If vGrd.Columns(column.Name).Visible = True Then
                 If vGrd.Columns(column.Name).Width > 25 Then
@@ -299,8 +299,8 @@ Public Class ExportGridToPdf
         Next
 
         Dim cellCont As String = ""
-        Dim normalFont As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.FontFamily.HELVETICA, 9, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
-        Dim boldFont As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.FontFamily.HELVETICA, 9, iTextSharp.text.Font.BOLD, BaseColor.BLACK)
+        Dim normalFont As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.HELVETICA, 9, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+        Dim boldFont As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.HELVETICA, 9, iTextSharp.text.Font.BOLD, BaseColor.BLACK)
         Dim rowGrey As Boolean = False
         Dim col1Width As Integer = 0
         For Each row As DataGridViewRow In vGrd.Rows
@@ -323,8 +323,8 @@ Public Class ExportGridToPdf
                             If rowGrey = True Then pcell.BackgroundColor = New BaseColor(255, 202, 5)
                         End If
                         pcell.UseVariableBorders = True
-                        pcell.BorderColorTop = BaseColor.LIGHT_GRAY
-                        pcell.BorderColorBottom = BaseColor.LIGHT_GRAY
+                        pcell.BorderColorTop = BaseColor.LightGray
+                        pcell.BorderColorBottom = BaseColor.LightGray
                         pdfTable.AddCell(pcell)
                     End If
                 End If
@@ -337,7 +337,7 @@ Public Class ExportGridToPdf
         Dim pathSave As String = Connection.tempPathForPdf
         If Not System.IO.Directory.Exists(pathSave) Then System.IO.Directory.CreateDirectory(pathSave)
 
-        Dim headerFont As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.FontFamily.HELVETICA, 9, iTextSharp.text.Font.BOLD, BaseColor.BLACK)
+        Dim headerFont As iTextSharp.text.Font = New iTextSharp.text.Font(iTextSharp.text.Font.HELVETICA, 9, iTextSharp.text.Font.BOLD, BaseColor.BLACK)
         Dim pdfHead = New Paragraph("SAMPLE TRADERS" & vbNewLine & vReportHadder & vbNewLine & "Print Date: " & Date.Now, headerFont)
         pdfHead.SpacingBefore = 20
         pdfHead.SpacingAfter = 20

@@ -227,7 +227,7 @@ Partial Public Class Comman_class
         Return ds
     End Function
     Public Sub AddGridCol(ByVal vgrd As DataGridView, ByVal vColName As String, ByVal vColHadder As String, ByVal vcolWidth As Long, ByVal vReadOnly As Boolean, _
-                     ByVal vSortMode As DataGridViewColumnSortMode, ByVal vVisible As Boolean, ByVal vCheckBox As Boolean, _
+                     Optional ByVal vSortMode As DataGridViewColumnSortMode = DataGridViewColumnSortMode.Automatic, Optional ByVal vVisible As Boolean = True, Optional ByVal vCheckBox As Boolean = False, _
                      Optional ByVal vAlignment As DataGridViewContentAlignment = DataGridViewContentAlignment.BottomLeft, _
                      Optional ByVal vBackColor As System.Drawing.Color = Nothing)
 
@@ -372,7 +372,7 @@ SaveGridError:
         End If
     End Sub
     Public Function isDuplicate(ByVal vTableName As String, ByVal vFieldName As String, ByVal vValue As String, _
-                           ByVal vID_FieldName As String, ByVal vSkipSerialNo As Long, ByVal vWhereSQL As String, _
+                           ByVal vID_FieldName As String, ByVal vSkipSerialNo As Long, Optional ByVal vWhereSQL As String = "", _
                            Optional ByVal vMsg As String = "") As Boolean
 
         Dim strSQL As String, ds As DataSet, vReturn As Boolean
@@ -556,9 +556,15 @@ SaveGridError:
         connectionString(conn)
         ExecuteWithCommand(vSql, New SqlCommand("", conn))
     End Sub
-    Public Sub ExecuteNonQuery_Conn(ByVal vCmd As SqlCommand, ByVal vSql As String)
-        ExecuteWithCommand(vSql, vCmd)
-    End Sub
+    ''' <summary>
+    ''' Runs the text on the caller's command, keeping its parameters and transaction; gives the
+    ''' rows affected.
+    ''' </summary>
+    Public Function ExecuteNonQuery_Conn(ByVal vCmd As SqlCommand, ByVal vSql As String) As Integer
+        vCmd.CommandText = vSql
+        vCmd.CommandType = CommandType.Text
+        Return vCmd.ExecuteNonQuery()
+    End Function
     ''' <summary>
     ''' The next free value: the current maximum plus one, 1 on an empty table.
     ''' </summary>

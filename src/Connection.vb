@@ -239,7 +239,7 @@ Module Connection
     End Sub
 
 
-    Public Sub AddlistData(ByVal ListBoxNAme As CheckedListBox, ByVal TableName As String, ByVal ItemData As String, ByVal ItemName As String, ByVal WHERE As String, ByVal vSelectAll As Boolean, ByVal vOrderBy As String, ByVal vAllChecked As Boolean, Optional ByVal DataBase As String = "")
+    Public Sub AddlistData(ByVal ListBoxNAme As CheckedListBox, ByVal TableName As String, ByVal ItemData As String, ByVal ItemName As String, ByVal WHERE As String, ByVal vSelectAll As Boolean, ByVal vOrderBy As String, Optional ByVal vAllChecked As Boolean = False, Optional ByVal DataBase As String = "")
 
         comman_cls_obj.connectionString(conn)
         Dim vSQL As String

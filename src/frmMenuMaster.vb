@@ -45,7 +45,7 @@ Public Class frmMenuMaster
             .Rows.Clear()
 
             ' This runs after the columns are added, so the saved layout has columns to apply to.
-            GetGridSettings(Me, grd)
+            comman_cls_obj.GetGridSettings(Me, grd)
         End With
     End Sub
 
@@ -131,7 +131,7 @@ Public Class frmMenuMaster
 
     Private Sub frmMenuMaster_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         GridSettings()
-        GetGridPermissions(Me.Name, grd)
+        comman_cls_obj.GetGridPermissions(Me.Name, grd)
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click

@@ -657,7 +657,7 @@ Public Class frmSaleInvoice
             OpenFileDialog1.InitialDirectory = "c:\"
             OpenFileDialog1.ShowDialog()
 
-            If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If OpenFileDialog1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 Dim fileIfo As New FileInfo(OpenFileDialog1.FileName)
                 ' Files over 20,500 bytes are redrawn at 320 by 240, whatever their proportions,
                 ' and saved over the chosen file.

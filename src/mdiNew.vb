@@ -50,6 +50,8 @@ Public Class mdiNew
         Dim objNode As New TreeNode
         objNode = trvMenu.Nodes(0)
         PopulateTreeView(0, objNode)
+        trvMenu.Nodes.Add(New TreeNode("Favorites"))
+        favTreeViewPopulate(0, trvMenu.Nodes(1))
         trvMenu.ExpandAll()
         trvMenu.SelectedNode = trvMenu.Nodes(0)
     End Sub
@@ -87,6 +89,7 @@ Public Class mdiNew
         Next
     End Sub
     Private Sub trvMenu_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles trvMenu.NodeMouseClick
+        If e.Node.Parent Is trvMenu.Nodes(1) Then favtrvMenu_NodeMouseClick(sender, e) : Exit Sub
         If e.Button = Windows.Forms.MouseButtons.Right Then
 
             Open_Form(e.Node.Tag)
