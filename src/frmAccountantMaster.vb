@@ -77,6 +77,8 @@ Public Class frmAccountantMaster
             cmd.Transaction = My_Trans
             cmd.Connection = conn
 
+            cmd.Parameters.AddWithValue("@SNo", Val(txtID.Text))
+            comman_cls_obj.ExecuteNonQuery_Conn(cmd, "DELETE FROM AccountantMaster WHERE SNo = @SNo")
             My_Trans.Commit()
             MsgBox("Data Deleted Sucessfully", MsgBoxStyle.Information)
             Clear_Fields()

@@ -73,6 +73,8 @@ Public Class frmAdvocateMaster
             Trans = conn.BeginTransaction
             cmd.Transaction = Trans
             cmd.Connection = conn
+            cmd.Parameters.AddWithValue("@SNo", Val(txtID.Text))
+            comman_cls_obj.ExecuteNonQuery_Conn(cmd, "DELETE FROM AdvocateMaster WHERE SNo = @SNo")
             Trans.Commit()
 
             MsgBox("Data Deleted Sucessfully", MsgBoxStyle.Information)

@@ -89,6 +89,8 @@ Public Class frmBankMaster
             cmd.Connection = conn
 
 
+            cmd.Parameters.AddWithValue("@SNo", Val(txtID.Text))
+            comman_cls_obj.ExecuteNonQuery_Conn(cmd, "DELETE FROM BankMaster WHERE SNo = @SNo")
             Trans.Commit()
 
             MsgBox("Data Deleted Sucessfully", MsgBoxStyle.Information)

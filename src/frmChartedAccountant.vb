@@ -57,6 +57,8 @@ Public Class frmChartedAccountant
             sqlTrans = conn.BeginTransaction
             cmd.Transaction = sqlTrans
             cmd.Connection = conn
+            cmd.Parameters.AddWithValue("@SNo", Val(txtID.Text))
+            comman_cls_obj.ExecuteNonQuery_Conn(cmd, "DELETE FROM ChartedAccountantMaster WHERE SNo = @SNo")
             sqlTrans.Commit()
             MsgBox("Data Deleted Sucessfully", MsgBoxStyle.Information)
             Clear_Fields()

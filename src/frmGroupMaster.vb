@@ -84,6 +84,8 @@ Public Class frmGroupMaster
             mycmd.Transaction = myTrans
             mycmd.Connection = conn
 
+            mycmd.Parameters.AddWithValue("@SNo", Val(txtID.Text))
+            comman_cls_obj.ExecuteNonQuery_Conn(mycmd, "DELETE FROM CompanyGroupMaster WHERE SNo = @SNo")
             myTrans.Commit()
 
             MsgBox("Data Deleted Sucessfully", MsgBoxStyle.Information)

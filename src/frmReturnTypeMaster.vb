@@ -103,6 +103,8 @@ Public Class frmReturnTypeMaster
             trn = conn.BeginTransaction
             cmd.Transaction = trn
             cmd.Connection = conn
+            cmd.Parameters.AddWithValue("@SNo", Val(txtID.Text))
+            comman_cls_obj.ExecuteNonQuery_Conn(cmd, "DELETE FROM ReturnTypeMaster WHERE SNo = @SNo")
             trn.Commit()
             MsgBox("Data Deleted Sucessfully", MsgBoxStyle.Information)
             Clear_Fields()
