@@ -21,7 +21,7 @@ Module Program
         SqlFunctions.Register()
 
         Dim tables As Long
-        Using c As New SqliteConnection("Data Source=" & db & ";Version=3;")
+        Using c As New SqliteConnection(Session.ConnString(db))
             c.Open()
             Using cmd = c.CreateCommand()
                 cmd.CommandText = "SELECT count(*) FROM sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite%' AND substr(name, 1, 2) <> '__'"

@@ -121,16 +121,20 @@ Public Class Session
         "CREATE TEMP VIEW __sys_identity_columns AS SELECT tname AS object_id, cname AS name FROM __identity"}
 
     Public Sub New(file As String)
-        Db = New SqliteConnection("Data Source=" & file & ";Version=3;")
+        Db = New SqliteConnection(ConnString(file))
         Db.Open()
         Exec("PRAGMA busy_timeout = 30000")
-        Exec("PRAGMA journal_mode = WAL")
-        Exec("PRAGMA synchronous = NORMAL")
         Exec("CREATE TABLE IF NOT EXISTS __procs (name TEXT PRIMARY KEY COLLATE NOCASE, src TEXT NOT NULL)")
         For Each v In Views
             Exec(v)
         Next
     End Sub
+
+    ' Write-ahead log: readers do not wait for a writer. The journal mode is named here because
+    ' the provider would otherwise set its default on every open, which needs the file to itself.
+    Public Shared Function ConnString(file As String) As String
+        Return "Data Source=" & file & ";Version=3;Journal Mode=WAL;Synchronous=Normal;Default Timeout=30"
+    End Function
 
     Public Sub Close()
         Try
@@ -250,7 +254,10 @@ Public Class Session
                 End If   ' other SET options change nothing here
             Case "DECLARE" : DeclareVars(t, sc)
             Case "RETURN"
-                If t.Count > 1 Then sc.ReturnValue = CInt(New SqlType With {.Kind = "i"c}.Coerce(Eval(t.GetRange(1, t.Count - 1), sc)))
+                If t.Count > 1 Then   ' RETURN NULL returns 0, as in SQL Server
+                    Dim v = New SqlType With {.Kind = "i"c}.Coerce(Eval(t.GetRange(1, t.Count - 1), sc))
+                    sc.ReturnValue = If(TypeOf v Is DBNull, 0, CInt(v))
+                End If
                 sc.Returned = True
             Case "PRINT", "USE", "GRANT"
             Case "BEGIN"

@@ -74,7 +74,7 @@ End Class
 
 Public Module TSql
     Public Function Tokenize(sql As String) As List(Of Tok)
-        Dim r As New List(Of Tok), i = 0, n = sql.Length, sp = False
+        Dim r As New List(Of Tok), i = 0, n = sql.Length, sp = True
         While i < n
             Dim c = sql(i), start = i
             If Char.IsWhiteSpace(c) Then
