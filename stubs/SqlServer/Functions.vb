@@ -214,7 +214,7 @@ End Class
 Public Module SqlFunctions
     Public Sub Register()
         For Each t In {GetType(FnGetDate), GetType(FnLen), GetType(FnYear), GetType(FnMonth), GetType(FnDay),
-                       GetType(FnDateAdd), GetType(FnDateDiff), GetType(FnDatePart), GetType(FnServerProperty),
+                       GetType(FnDateAdd), GetType(FnDateDiff), GetType(FnDatePart), GetType(FnDateName), GetType(FnServerProperty),
                        GetType(FnToDate), GetType(FnToChar), GetType(FnObjName), GetType(FnTypePart)}
             SqliteFunction.RegisterFunction(t)
         Next
@@ -326,6 +326,19 @@ End Class
 Public Class FnDatePart : Inherits SqliteFunction
     Public Overrides Function Invoke(a As Object()) As Object
         Return Safe(Function() If(IsNull(a(1)), DBNull.Value, CObj(Part(CStr(a(0)), DateArg(a(1)).Value))))
+    End Function
+End Class
+
+<SqliteFunction(Name:="DATENAME", Arguments:=2, FuncType:=FunctionType.Scalar)>
+Public Class FnDateName : Inherits SqliteFunction
+    Public Overrides Function Invoke(a As Object()) As Object
+        Return Safe(Function()
+                        If IsNull(a(1)) Then Return DBNull.Value
+                        Dim p = CStr(a(0)), d = DateArg(a(1)).Value
+                        If p = "month" OrElse p = "mm" OrElse p = "m" Then Return d.ToString("MMMM", Inv)
+                        If p = "weekday" OrElse p = "dw" Then Return d.ToString("dddd", Inv)
+                        Return CObj(Part(p, d).ToString(Inv))
+                    End Function)
     End Function
 End Class
 

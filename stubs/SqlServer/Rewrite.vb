@@ -129,7 +129,7 @@ Public Class Rewriter
                 s = CastTo(a(0).GetRange(asAt + 1, a(0).Count - asAt - 1), Render(Rw(a(0).GetRange(0, asAt))), "")
             Case "DATEDIFF", "DATEADD", "DATEPART", "DATENAME"
                 Need(k, a, 2)
-                s = If(k.U = "DATENAME", "DATEPART", k.U) & "('" & a(0)(0).Text.ToLowerInvariant() & "'"
+                s = k.U & "('" & a(0)(0).Text.ToLowerInvariant() & "'"
                 For n = 1 To a.Count - 1
                     s &= ", " & R(n)
                 Next

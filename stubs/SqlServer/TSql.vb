@@ -73,6 +73,8 @@ Public Class Stmt
 End Class
 
 Public Module TSql
+    Private ReadOnly NumberRx As New Text.RegularExpressions.Regex("\G(\d+(\.\d*)?|\.\d+)([eE][-+]?\d+)?")
+
     Public Function Tokenize(sql As String) As List(Of Tok)
         Dim r As New List(Of Tok), i = 0, n = sql.Length, sp = True
         While i < n
@@ -121,9 +123,8 @@ Public Module TSql
                 Loop
                 r.Add(New Tok(TK.Quoted, sb.ToString(), sp, start))
             ElseIf Char.IsDigit(c) OrElse (c = "."c AndAlso i + 1 < n AndAlso Char.IsDigit(sql(i + 1))) Then
-                While i < n AndAlso (Char.IsLetterOrDigit(sql(i)) OrElse sql(i) = "."c)
-                    i += 1
-                End While
+                Dim m = NumberRx.Match(sql, i)
+                i += Math.Max(m.Length, 1)
                 r.Add(New Tok(TK.Num, sql.Substring(start, i - start), sp, start))
             ElseIf c = "@"c OrElse c = "_"c OrElse c = "#"c OrElse Char.IsLetter(c) Then
                 i += 1
@@ -290,9 +291,12 @@ Public Module TSql
 
     Public Function Render(t As IEnumerable(Of Tok)) As String
         Dim sb As New StringBuilder
+        Dim prev As Tok = Nothing
         For Each k In t
-            If sb.Length > 0 AndAlso k.Space Then sb.Append(" "c)
+            ' "5And" as written is 5 and AND: words and numbers keep a space between them.
+            If sb.Length > 0 AndAlso (k.Space OrElse (prev.Kind <> TK.Sym AndAlso k.Kind <> TK.Sym)) Then sb.Append(" "c)
             sb.Append(k.Render())
+            prev = k
         Next
         Return sb.ToString()
     End Function
