@@ -15,7 +15,7 @@ Public Module Dates
     Private ReadOnly DayFirst As String() = Iso.Concat({"d/M/yyyy", "d/M/yyyy H:mm", "d/M/yyyy H:mm:ss", "d/M/yyyy h:mm:ss tt", "d-M-yyyy", "d.M.yyyy"}).Concat(Named).ToArray()
     ' The literal forms rewritten to the stored form: 'MM/dd/yyyy' (month first, as SQL Server
     ' reads it), 'dd-MMM-yyyy' and 'yyyy-MM-dd', each with an optional time.
-    Private ReadOnly LiteralRx As New Regex("^(\d{1,2}/\d{1,2}/\d{4}|\d{1,2}-[A-Za-z]{3}-\d{2,4}|\d{4}-\d{2}-\d{2})([ T]\d{1,2}:\d{2}(:\d{2}(\.\d{1,7})?)?\s*([AaPp][Mm])?)?$")
+    Private ReadOnly LiteralRx As New Regex("^(\d{1,2}[/.-]\d{1,2}[/.-]\d{4}|\d{1,2}-[A-Za-z]{3}-\d{2,4}|\d{4}-\d{2}-\d{2})([ T]\d{1,2}:\d{2}(:\d{2}(\.\d{1,7})?)?\s*([AaPp][Mm])?)?$")
     Private ReadOnly StoredRx As New Regex("^\d{4}-\d{2}-\d{2} \d{2}:\d{2}:\d{2}\.\d{3}$")
     Public ReadOnly Base As New DateTime(1900, 1, 1)
 

@@ -383,7 +383,8 @@ Public Class Session
             t = SqlType.Parse(decl)
         Else
             Dim known = ColTypeOf(name)
-            If known IsNot Nothing AndAlso rows.All(Function(r) Fits(SqlType.Parse(known), r(i))) Then t = SqlType.Parse(known)
+            Dim kt = If(known Is Nothing, Nothing, SqlType.Parse(known))
+            If kt IsNot Nothing AndAlso rows.All(Function(r) Fits(kt, r(i))) Then t = kt
         End If
         If t Is Nothing Then
             Dim vals = rows.Select(Function(r) r(i)).Where(Function(v) Not TypeOf v Is DBNull).ToList()
