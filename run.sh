@@ -11,6 +11,6 @@ if [ -z "${DISPLAY:-}" ]; then
   Xvfb :99 -screen 0 1366x900x24 >/dev/null 2>&1 & pids+=($!)
   export DISPLAY=:99
 fi
-mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe --port 1433 --db cms.db --script src/Database/CMS.sql & pids+=($!)
+mono stubs/SqlServer/bin/Debug/net48/SqlServerStandIn.exe --port 1433 --db cms.db --script src/Database/CMS.sql & pids+=($!)
 for _ in $(seq 1 100); do (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null && break; sleep 0.2; done
 mono src/bin/Debug/net48/ReturnManagement.exe

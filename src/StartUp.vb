@@ -8,7 +8,7 @@ Module StartUp
     Public Sub Main()
         Application.EnableVisualStyles()
         If New frmLogin().ShowDialog() <> DialogResult.OK Then Exit Sub
-        Application.Run(New mdiNew)
+        Application.Run(mdiNew)
     End Sub
 
     ''' <summary>
@@ -30,9 +30,14 @@ Module StartUp
         CURRENT_USER_TYPE = cc.dsvalue(ds, 0, "UserType")
         CURRENT_USER_EMAILID = cc.dsvalue(ds, 0, "MailID")
 
-        Dim cmdYear As New SqlCommand("SELECT YearID FROM FinancialYearMaster WHERE YearFrom <= @Today AND YearTo >= @Today", conn)
+        Dim cmdYear As New SqlCommand("SELECT YearID, YearFrom, YearTo, (SELECT MAX(p.YearID) FROM FinancialYearMaster p WHERE p.YearTo < f.YearFrom) AS PreviousYearID " &
+                                      "FROM FinancialYearMaster f WHERE YearFrom <= @Today AND YearTo >= @Today", conn)
         cmdYear.Parameters.AddWithValue("@Today", Date.Today)
-        CURRENT_FINYEAR_ID = Convert.ToInt32(cmdYear.ExecuteScalar())
+        ds = Return_DataSet(cmdYear)
+        CURRENT_FINYEAR_ID = cc.dsvalue(ds, 0, "YearID")
+        YEAR_FROM = ds.Tables(0).Rows(0)("YearFrom")
+        YEAR_TO = ds.Tables(0).Rows(0)("YearTo")
+        PREVIOUS_FINYEAR_ID = cc.chk_Null_Value(ds.Tables(0).Rows(0)("PreviousYearID"), "N")
 
         With ConfigurationManager.AppSettings
             CURRENT_USER_MAILSERVER = .Item("MailServer")

@@ -12,7 +12,7 @@ if [ -z "${DISPLAY:-}" ]; then
   Xvfb :97 -screen 0 1366x900x24 >/dev/null 2>&1 & pids+=($!)
   export DISPLAY=:97
 fi
-mono stubs/SqlServer/bin/Debug/net48/SqlServer.exe --port 1433 --db "$work/cms.db" --script src/Database/CMS.sql >"$work/sqlserver.log" 2>&1 & pids+=($!)
+mono stubs/SqlServer/bin/Debug/net48/SqlServerStandIn.exe --port 1433 --db "$work/cms.db" --script src/Database/CMS.sql >"$work/sqlserver.log" 2>&1 & pids+=($!)
 for _ in $(seq 1 100); do (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null && break; sleep 0.2; done
 cd tests/ReturnManagement.Tests/bin/Debug/net48
 set +e
