@@ -1,7 +1,7 @@
 ' Stand-in for Microsoft SQL Server for ReturnManagement: a small working replacement behind SQLite.
 ' Program.vb: the settings, the database file (made from the database script when it has no
 ' tables) and the listener, one thread per client connection.
-'   SqlServerStandIn.exe [--port 1433] [--db cms.db] [--script src/Database/CMS.sql]
+'   SqlServerStandIn.exe [--port 1433] [--db cms.db] [--script src/Database/CMS.sql] [--log]
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
@@ -10,6 +10,7 @@ Imports Mono.Data.Sqlite
 Module Program
     Function Main(args As String()) As Integer
         Dim port = 1433, db = "cms.db", script = IO.Path.Combine("src", "Database", "CMS.sql")
+        Session.LogRequests = args.Contains("--log")
         For i = 0 To args.Length - 2
             Select Case args(i)
                 Case "--port" : port = CInt(args(i + 1))

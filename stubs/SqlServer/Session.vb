@@ -153,7 +153,10 @@ Public Class Session
 
     ' ---- Requests -------------------------------------------------------------------------
 
+    Public Shared LogRequests As Boolean   ' --log: each batch, call and error on standard error
+
     Public Sub RunBatch(sql As String)
+        If LogRequests Then Console.Error.WriteLine("batch: " & sql.Trim())
         Try
             RunList(TSql.Parse(sql), New Scope)
             Out.Done(&HFD, 0, 0, 0)
@@ -163,6 +166,7 @@ Public Class Session
     End Sub
 
     Public Sub RunRpc(name As String, args As List(Of RpcArg), last As Boolean)
+        If LogRequests Then Console.Error.WriteLine("call: " & name & " " & String.Join(", ", args.Select(Function(a) a.Name & "=" & Convert.ToString(a.Value, Inv))))
         Try
             Out.ReturnStatus(CallProc(name, args))
             For n = 0 To args.Count - 1
@@ -178,6 +182,7 @@ Public Class Session
         Dim msg = ex.Message
         If TypeOf ex Is SqliteException AndAlso msg.Contains(vbLf) Then msg = msg.Substring(msg.IndexOf(vbLf) + 1).Trim()
         If Not (TypeOf ex Is SqlError OrElse TypeOf ex Is SqliteException) Then Console.Error.WriteLine(ex.ToString())
+        If LogRequests Then Console.Error.WriteLine("error: " & msg)
         Out.Error(msg)
         Out.Done(token, 2, 0, 0)
     End Sub
