@@ -16,11 +16,9 @@ Public Class Harness
     Private WithEvents tmr As New Timer With {.Interval = 50}
 
     Public Sub New(ParamArray vAnswers() As MsgBoxResult)
-        SyncLock GetType(Harness)
-            If Connection.CURRENT_USER_ID = 0 Then Assert.Equal("", StartUp.SignIn("admin", "admin"))
-        End SyncLock
         For Each a In vAnswers : Answers.Enqueue(a) : Next
         tmr.Start()
+        If Connection.CURRENT_USER_ID = 0 Then Assert.Equal("", StartUp.SignIn("admin", "admin"))
     End Sub
 
     Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
