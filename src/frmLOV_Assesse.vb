@@ -196,7 +196,8 @@ Public Class frmLOV_Assesse
                 propAssesseName = Mid(propAssesseName, 1, propAssesseName.Length - 1)
             End If
         End If
-        Me.Hide()
+        ' Close ends the dialog as Hide does on .NET; under Mono a hidden dialog leaves the windows behind it disabled.
+        Me.Close()
     End Sub
 
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
