@@ -53,7 +53,7 @@ Public Class frmListofValues
         If e.KeyCode = Keys.Enter Then
             PickValue()
         ElseIf e.KeyCode = Keys.Escape Then
-            Me.Hide()
+            Me.Close()
         ElseIf e.KeyCode = Keys.Down AndAlso txtSearch.Focused Then
             grd.Focus()
         End If
@@ -67,6 +67,6 @@ Public Class frmListofValues
         If grd.CurrentRow Is Nothing Then Exit Sub
         ListOfValueItem = Convert.ToString(grd.CurrentRow.Cells(0).Value)
         If grd.ColumnCount > 1 Then ListOfValueItemID = Val(grd.CurrentRow.Cells(1).Value)
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class
