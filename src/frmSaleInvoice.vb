@@ -86,7 +86,9 @@ Public Class frmSaleInvoice
         comman_cls_obj.GetGridSettings(Me, grd)
 
 
-        comman_cls_obj.AddGridCol(grdAssesseList, colsAsse.Sel.ToString, "", 30, False, DataGridViewColumnSortMode.NotSortable, True, True, DataGridViewContentAlignment.BottomLeft, col)
+        ' Read-only, so only grdAssesseList_CellClick toggles the tick: under Mono an editable tick is
+        ' committed back and toggled again after that handler has read it.
+        comman_cls_obj.AddGridCol(grdAssesseList, colsAsse.Sel.ToString, "", 30, True, DataGridViewColumnSortMode.NotSortable, True, True, DataGridViewContentAlignment.BottomLeft, col)
         comman_cls_obj.AddGridCol(grdAssesseList, colsAsse.AssesseName.ToString, "Assesse Name", 150, False, DataGridViewColumnSortMode.Automatic, True, False, DataGridViewContentAlignment.BottomLeft, col)
         comman_cls_obj.AddGridCol(grdAssesseList, colsAsse.Pan.ToString, "Pan", 100, True, DataGridViewColumnSortMode.Automatic, True, False, DataGridViewContentAlignment.BottomLeft, col)
         comman_cls_obj.AddGridCol(grdAssesseList, colsAsse.ID.ToString, "ID", 0, True, DataGridViewColumnSortMode.NotSortable, False, False, DataGridViewContentAlignment.BottomLeft, col)
