@@ -286,6 +286,10 @@ Namespace MdiTabControl
             Dim tabs As WinForms.TabControl = TryCast(Parent, WinForms.TabControl)
             If tabs Is Nothing Then Return
             Dim index As Integer = tabs.TabPages.IndexOf(Me)
+            ' The active control leaves the page first: Mono moves an active control lost with a removed
+            ' page to the tab control while its selected index still names the page, which throws for the last page.
+            Dim host As ContainerControl = TryCast(tabs.GetContainerControl(), ContainerControl)
+            If host IsNot Nothing AndAlso (host.ActiveControl Is Me OrElse Contains(host.ActiveControl)) Then host.ActiveControl = tabs
             tabs.TabPages.Remove(Me)
             If tabs.TabCount > 0 Then
                 ' Select the neighbour and make sure its page is shown (Mono may leave it hidden).
