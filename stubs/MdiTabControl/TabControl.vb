@@ -2,7 +2,9 @@
 ' Built on System.Windows.Forms.TabControl: each screen (a Form) added to TabPages lives in its own tab page,
 ' headed by the form's Text. A close button at the right end of the tab strip, and "Close" on a tab's
 ' right-click menu, close that tab's form; when a hosted form closes, its tab goes away.
+Imports System.ComponentModel
 Imports System.Drawing
+Imports System.Reflection
 Imports System.Windows.Forms
 Imports WinForms = System.Windows.Forms
 
@@ -237,10 +239,17 @@ Namespace MdiTabControl
 
         ''' <summary>Hosts the form in a new tab page (headed by its Text), selects that page and shows the form.</summary>
         Public Function Add(ByVal form As Form) As TabPage
+            ' A form shown before it is hosted has had its Load; Mono raises Load again when the form's
+            ' recreated window is shown (.NET raises it once), so its Load handlers sit out that Show.
+            Dim loadKey As Object = If(form.Created, GetType(Form).GetField("LoadEvent", BindingFlags.NonPublic Or BindingFlags.Static)?.GetValue(Nothing), Nothing)
+            Dim events As EventHandlerList = CType(GetType(Component).GetProperty("Events", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), EventHandlerList)
+            Dim onLoad As [Delegate] = If(loadKey Is Nothing, Nothing, events(loadKey))
+            If onLoad IsNot Nothing Then events.RemoveHandler(loadKey, onLoad)
             Dim page As New TabPage(form)
             _tabs.TabPages.Add(page)
             _tabs.SelectedTab = page
             form.Show()
+            If onLoad IsNot Nothing Then events.AddHandler(loadKey, onLoad)
             Return page
         End Function
     End Class
