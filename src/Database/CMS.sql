@@ -315,12 +315,10 @@ CREATE TABLE ReturnDetails (
 );
 GO
 
-/* The address list of the F2 picker of the e-mail sender (frmListofValues on Accounts, field Email). */
-CREATE TABLE Accounts (
-    AccID int IDENTITY(1,1) PRIMARY KEY,
-    AccName varchar(200) NULL,
-    Email varchar(200) NULL
-);
+/* The address list of the F2 picker of the e-mail sender (frmListofValues on Accounts, field Email):
+   the e-mail addresses of the assessees. */
+CREATE VIEW Accounts AS
+    SELECT Email FROM CompanyMaster WHERE ISNULL(Email, '') <> '';
 GO
 
 /* ===================================================================== */
