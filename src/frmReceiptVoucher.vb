@@ -24,7 +24,7 @@ Public Class frmReceiptVoucher
 
         ' The voucher number box is read-only, so this prefill from get_MaxID and the load in
         ' EditVoucher are the only places its value is set.
-        txtVoucherNo.Text = comman_cls_obj.get_MaxID("ReceiptVoucher", "VoucherNo", "")
+        txtVoucherNo.Text = comman_cls_obj.get_MaxID("ReceiptMaster", "VoucherNo", "")
         txtVoucherNo.Focus()
     End Sub
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
@@ -54,8 +54,8 @@ Public Class frmReceiptVoucher
             cmd.Transaction = trans
             cmd.Connection = conn
 
-            ' The row to delete is chosen by the ID held in txtCompID.
-            strTempsql = "Delete from ReceiptMaster Where SNo = " & Val(txtCompID.Text)
+            ' The row to delete is the loaded voucher, keyed by txtVoucherID.
+            strTempsql = "Delete from ReceiptMaster Where SNo = " & Val(txtVoucherID.Text)
             comman_cls_obj.ExecuteNonQuery_Conn(cmd, strTempsql)
 
             trans.Commit()
@@ -190,12 +190,12 @@ Public Class frmReceiptVoucher
         Try
             Dim strQuery As String
 
-            strQuery = " Select IM.SNO INvoiceID, IM.INvoiceNo, IM.InvoiceDate, IM.SubTotal, IM.TaxPerc, IM.TaxAmt, IM.GRandTotal," &
+            strQuery = " Select IM.SNO INvoiceID, IM.VoucherNo INvoiceNo, IM.VoucherDate InvoiceDate, IM.Type VoucherType, IM.CashAmount, IM.ChequeNo, IM.ChequeDate, IM.ChequeAmount," &
                        "IM.EnteredOn, IM.LastModifiedOn, " &
                          "  CM.SNO CompID, CM.PersonName, CM.CompanyName, CM.Address, Cm.City, CM.State, CM.Pan,CM.Tan,CM.GSTIN, " &
                        "CM.Type,CM.GroupID, isnull(CGM.Name,'') GroupName , " &
                        " u.UserName EnterBy, l.UserName ModifiedBy " &
-                       " from InvoiceMaster IM Left outer Join CompanyMaster CM ON IM.CompID = CM.SNO " &
+                       " from ReceiptMaster IM Left outer Join CompanyMaster CM ON IM.CompID = CM.SNO " &
                        "                       left outer join CompanyGroupMaster CGM on CM.GroupID = CGM.SNo " &
                        " left outer join Users        u  on im.EnterByUserID = u.Sno " &
                        " left outer join Users        l  on im.LastModifiedByUserID = l.Sno " &
@@ -208,6 +208,12 @@ Public Class frmReceiptVoucher
                 txtVoucherNo.Text = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("InvoiceNo"), "N")
                 txtVoucherID.Text = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("InvoiceID"), "N")
                 dtpVoucherDate.Value = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("InvoiceDate"), "D")
+                optBank.Checked = (comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("VoucherType"), "S") = "B")
+                optCash.Checked = Not optBank.Checked
+                txtCashAmount.Text = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("CashAmount"), "N")
+                txtChequeNo.Text = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("ChequeNo"), "S")
+                dtpChequeDate.Value = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("ChequeDate"), "D")
+                txtChequeAmount.Text = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("ChequeAmount"), "N")
 
                 Lov_Assesse1.GAL_Text = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("PersonName"), "S")
                 Lov_Assesse1.GAL_Tag = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("CompID"), "N")
