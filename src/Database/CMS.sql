@@ -412,14 +412,6 @@ CREATE TABLE ReceiptMaster (
 );
 GO
 
-/* The receipt voucher screen proposes its next number from MAX(VoucherNo) of this
-   table (frmReceiptVoucher.Clear_Fields), the vouchers themselves go to ReceiptMaster. */
-CREATE TABLE ReceiptVoucher (
-    SNo int IDENTITY(1,1) PRIMARY KEY,
-    VoucherNo int NULL
-);
-GO
-
 /* ===================================================================== */
 /* Stored procedures                                                     */
 /* ===================================================================== */
