@@ -123,6 +123,7 @@ Public Class frmReceiptVoucher
                 .pChequeNo = Val(txtChequeNo.Text)
                 .pChequeDate = dtpChequeDate.Value
                 .pChequeAmount = Val(txtChequeAmount.Text)
+                .pNarration = txtNarration.Text
 
                 .pEnterByUserID = CURRENT_USER_ID
                 ' The entered and modified stamps both take the server date, read through cmd
@@ -190,7 +191,7 @@ Public Class frmReceiptVoucher
         Try
             Dim strQuery As String
 
-            strQuery = " Select IM.SNO INvoiceID, IM.VoucherNo INvoiceNo, IM.VoucherDate InvoiceDate, IM.Type VoucherType, IM.CashAmount, IM.ChequeNo, IM.ChequeDate, IM.ChequeAmount," &
+            strQuery = " Select IM.SNO INvoiceID, IM.VoucherNo INvoiceNo, IM.VoucherDate InvoiceDate, IM.Type VoucherType, IM.CashAmount, IM.ChequeNo, IM.ChequeDate, IM.ChequeAmount, IM.Narration," &
                        "IM.EnteredOn, IM.LastModifiedOn, " &
                          "  CM.SNO CompID, CM.PersonName, CM.CompanyName, CM.Address, Cm.City, CM.State, CM.Pan,CM.Tan,CM.GSTIN, " &
                        "CM.Type,CM.GroupID, isnull(CGM.Name,'') GroupName , " &
@@ -214,6 +215,7 @@ Public Class frmReceiptVoucher
                 txtChequeNo.Text = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("ChequeNo"), "S")
                 dtpChequeDate.Value = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("ChequeDate"), "D")
                 txtChequeAmount.Text = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("ChequeAmount"), "N")
+                txtNarration.Text = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("Narration"), "S")
 
                 Lov_Assesse1.GAL_Text = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("PersonName"), "S")
                 Lov_Assesse1.GAL_Tag = comman_cls_obj.chk_Null_Value(ds.Tables(0).Rows(0).Item("CompID"), "N")
