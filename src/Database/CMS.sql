@@ -770,8 +770,7 @@ BEGIN
 END
 GO
 
-/* frmReceiptVoucher.cmdSave_Click through cls_ReceiptVoucher.Insert_Update, key 0 inserts.
-   The screen never fills Narration, so that parameter has a default. */
+/* frmReceiptVoucher.cmdSave_Click through cls_ReceiptVoucher.Insert_Update, key 0 inserts. */
 CREATE PROCEDURE ReceiptMaster_InsertUpdate
     @SNo int,
     @VoucherNo int,
