@@ -291,7 +291,7 @@ Public Class frmAccountantMaster
             ' The filter starts with "where 1 = 1" so each added condition can begin with "and".
             sql &= comman_cls_obj.getWildCardSQLTextBoxWithCheckBox("A.Name", txtSCourseName, chkWildCard)
             If Val(txtSCourseID.Text) <> 0 Then
-                sql = sql & " and A.ID = " & Val(txtSCourseID.Text)
+                sql = sql & " and A.SNo = " & Val(txtSCourseID.Text)
             End If
 
 

@@ -282,7 +282,7 @@ Public Class frmAdvocateMaster
                     " where 1 = 1  "
             sql = sql & comman_cls_obj.getWildCardSQLTextBoxWithCheckBox("A.Name", txtSCourseName, chkWildCard)
             If Val(txtSCourseID.Text) <> 0 Then
-                sql = sql & " and A.ID = " & Val(txtSCourseID.Text)
+                sql = sql & " and A.SNo = " & Val(txtSCourseID.Text)
             End If
             ds = New DataSet
             ds = comman_cls_obj.Return_DataSet(sql)

@@ -315,7 +315,7 @@ Public Class frmBankMaster
             sql = sql & comman_cls_obj.getWildCardSQLTextBoxWithCheckBox("A.Name", txtSCourseName, chkWildCard)
 
             If Val(txtSCourseID.Text) <> 0 Then
-                sql = sql & " and A.ID = " & Val(txtSCourseID.Text)
+                sql = sql & " and A.SNo = " & Val(txtSCourseID.Text)
             End If
             ds = New DataSet
             ds = comman_cls_obj.Return_DataSet(sql)

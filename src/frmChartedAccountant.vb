@@ -247,7 +247,7 @@ Public Class frmChartedAccountant
                  " where 1 = 1  "
             sql += comman_cls_obj.getWildCardSQLTextBoxWithCheckBox("A.Name", txtSCourseName, chkWildCard)
             If Val(txtSCourseID.Text) <> 0 Then
-                sql += " and A.ID = " & Val(txtSCourseID.Text)
+                sql += " and A.SNo = " & Val(txtSCourseID.Text)
             End If
             ds = New DataSet
             ds = comman_cls_obj.Return_DataSet(sql)

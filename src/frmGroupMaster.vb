@@ -318,7 +318,7 @@ Public Class frmGroupMaster
             & " where 1 = 1  "
             sql = sql + comman_cls_obj.getWildCardSQLTextBoxWithCheckBox("A.Name", txtSCourseName, chkWildCard)
 
-            If Val(txtSCourseID.Text) <> 0 Then sql = sql + " and A.ID = " + CStr(Val(txtSCourseID.Text))
+            If Val(txtSCourseID.Text) <> 0 Then sql = sql + " and A.SNo = " + CStr(Val(txtSCourseID.Text))
 
             ds = New DataSet
             ds = comman_cls_obj.Return_DataSet(sql)
