@@ -205,7 +205,7 @@ Public Class frmLOV_BankMaster
             cmdSave.Transaction = tranSave
             cmdSave.Connection = conn
 
-            sql = " Insert Into BankNameMaster (Name) Values (@Name)"
+            sql = " Insert Into BankMaster (Name) Values (@Name)"
             cmdSave.Parameters.AddWithValue("@Name", Trim(txtAgent.Text))
             comman_cls_obj.ExecuteNonQuery_Conn(cmdSave, sql)
 
