@@ -219,13 +219,6 @@ CREATE TABLE BankMaster (
 );
 GO
 
-/* The add-new button of the bank picker inserts into this table (frmLOV_BankMaster.SaveData). */
-CREATE TABLE BankNameMaster (
-    SNo int IDENTITY(1,1) PRIMARY KEY,
-    Name varchar(200) NULL
-);
-GO
-
 CREATE TABLE CompanyGroupMaster (
     SNo int IDENTITY(1,1) PRIMARY KEY,
     Name varchar(200) NULL,
