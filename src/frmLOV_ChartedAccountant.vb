@@ -225,7 +225,7 @@ Public Class frmLOV_ChartedAccountant
     Private Sub cmdAddNew_Click(sender As System.Object, e As EventArgs) Handles cmdAddNew.Click
         If txtAgent.Text <> "" Then
             If MsgBox("Do you want to Save New Advocate Name ?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "Save") = MsgBoxResult.Yes Then
-                If comman_cls_obj.isDuplicate("AdvocateMaster", "Name", Trim(txtAgent.Text), "SNo", 0, , "Entered Name is already in system.") = True Then
+                If comman_cls_obj.isDuplicate("ChartedAccountantMaster", "Name", Trim(txtAgent.Text), "SNo", 0, , "Entered Name is already in system.") = True Then
                     SearchValues()
                     Exit Sub
                 End If
