@@ -285,6 +285,8 @@ Namespace MdiTabControl
         Private Sub Form_Gone(ByVal sender As Object, ByVal e As EventArgs)
             Dim tabs As WinForms.TabControl = TryCast(Parent, WinForms.TabControl)
             If tabs Is Nothing Then Return
+            ' The only page: no tab is selected first, else Mono's removal reads the gone page and fails.
+            If tabs.TabCount = 1 Then tabs.SelectedIndex = -1
             Dim index As Integer = tabs.TabPages.IndexOf(Me)
             tabs.TabPages.Remove(Me)
             If tabs.TabCount > 0 Then
