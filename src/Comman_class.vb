@@ -243,7 +243,8 @@ Partial Public Class Comman_class
             vgrd.Columns.Add(Col)
         Else
             vgrd.Columns.Add(vColName, vColHadder)
-            vgrd.Columns(vColName).Width = vcolWidth
+            ' .NET raises a width under MinimumWidth to the minimum; Mono throws, so the minimum is given here.
+            vgrd.Columns(vColName).Width = Math.Max(vcolWidth, vgrd.Columns(vColName).MinimumWidth)
             vgrd.Columns(vColName).ReadOnly = vReadOnly
             vgrd.Columns(vColName).SortMode = vSortMode
             vgrd.Columns(vColName).Visible = vVisible
