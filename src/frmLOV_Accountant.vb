@@ -195,7 +195,7 @@ Public Class frmLOV_Accountant
 
         ' The form is hidden rather than closed, so the instance and its property values stay
         ' available to the caller.
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click

@@ -170,7 +170,7 @@ Public Class frmLOV_Advovates
             If propID <> "" Then propID = Mid(propID, 1, propID.Length - 1)
             If propAdvocateName <> "" Then propAdvocateName = Mid(propAdvocateName, 1, propAdvocateName.Length - 1)
         End If
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click

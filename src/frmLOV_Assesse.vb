@@ -196,7 +196,7 @@ Public Class frmLOV_Assesse
                 propAssesseName = Mid(propAssesseName, 1, propAssesseName.Length - 1)
             End If
         End If
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click

@@ -186,7 +186,7 @@ Public Class frmLOV_ChartedAccountant
                 propCAName = Mid(propCAName, 1, propCAName.Length - 1)
             End If
         End If
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdSearch_Click(sender As System.Object, e As System.EventArgs) Handles cmdSearch.Click
