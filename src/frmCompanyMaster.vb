@@ -32,7 +32,7 @@ Public Class frmCompanyMaster
     Private Sub GridSettings()
         comman_cls_obj.AddGridCol(grd, cols.Sno.ToString, "SNo", 35, False, DataGridViewColumnSortMode.Automatic, True, False)
         comman_cls_obj.AddGridCol(grd, cols.ReturnName.ToString, "Return Name", 140, False, DataGridViewColumnSortMode.Automatic, True, False)
-        comman_cls_obj.AddGridCol(grd, cols.Applicable.ToString, " ", 30, False, DataGridViewColumnSortMode.Automatic, True, True)
+        comman_cls_obj.AddGridCol(grd, cols.Applicable.ToString, " ", 30, True, DataGridViewColumnSortMode.Automatic, True, True)
         comman_cls_obj.AddGridCol(grd, cols.DueDate.ToString, "DueDate", 80, True, DataGridViewColumnSortMode.Automatic, True, False)
         comman_cls_obj.AddGridCol(grd, cols.ReturnType.ToString, "Retyrn Type", 80, True, DataGridViewColumnSortMode.Automatic, True, False)
         comman_cls_obj.AddGridCol(grd, cols.Amount.ToString, "Amount", 100, False, DataGridViewColumnSortMode.Automatic, True, False)
