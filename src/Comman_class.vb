@@ -243,7 +243,8 @@ Partial Public Class Comman_class
             vgrd.Columns.Add(Col)
         Else
             vgrd.Columns.Add(vColName, vColHadder)
-            vgrd.Columns(vColName).Width = vcolWidth
+            ' Windows Forms takes a width under the minimum as the minimum; Mono throws instead.
+            vgrd.Columns(vColName).Width = Math.Max(vcolWidth, vgrd.Columns(vColName).MinimumWidth)
             vgrd.Columns(vColName).ReadOnly = vReadOnly
             vgrd.Columns(vColName).SortMode = vSortMode
             vgrd.Columns(vColName).Visible = vVisible
