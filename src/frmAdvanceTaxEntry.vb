@@ -340,7 +340,11 @@ Public Class frmAdvanceTaxEntry
         Call Calculate()
     End Sub
 
+    ''' <summary>
+    ''' Prints the company and advance tax rows EditVoucher loaded, through the print options.
+    ''' </summary>
     Private Sub PrintToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PrintToolStripMenuItem.Click
-
+        If ds Is Nothing Then Exit Sub
+        ShowReportWithDataSet(System.Windows.Forms.Application.StartupPath & "\Reports\rptAdvanceTax.rpt", ds.Tables(0), "AdvanceTax" & GetCurrentDateTimeWithoutSpace())
     End Sub
 End Class

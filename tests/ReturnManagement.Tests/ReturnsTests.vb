@@ -52,6 +52,37 @@ Public Class ReturnsTests
         Harness.Invoke(f, "grd_CellMouseClick", f.grd, New DataGridViewCellMouseEventArgs(12, vRow, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
     End Sub
 
+    ' The instalment dates have equal day and month, so they read the same month first or day first.
+    Private Shared Sub SaveAdvanceTax(vCompanyID As Integer, vTax As String, vQ1Deposit As String)
+        Dim f As New frmAdvanceTaxEntry : f.Show()
+        f.EditVoucher(vCompanyID)
+        f.txtCSale.Text = "500000" : f.txtCGrossProfit.Text = "100000" : f.txtCNetProfit.Text = "50000"
+        f.txtCAdvanceTax.Text = vTax : f.txtQ1Deposite.Text = vQ1Deposit
+        f.txtQ1Date.Text = "06/06/" & Date.Today.Year : f.txtQ2Date.Text = "09/09/" & Date.Today.Year
+        f.txtQ3Date.Text = "12/12/" & Date.Today.Year : f.txtQ4Date.Text = "03/03/" & Date.Today.Year
+        Harness.Invoke(f, "cmdSave_Click", Nothing, EventArgs.Empty)
+        f.Close()
+    End Sub
+
+    ' Runs an export as its menu does, into a folder of the test's own, and returns the text of the
+    ' file written (a PDF's shown strings run together). Opening the file afterwards fails where
+    ' no program is registered for it, the file being written by then.
+    Private Shared Function Export(f As Form, vHandler As String, vPattern As String) As String
+        Dim vFolder As String = Path.Combine(Path.GetTempPath(), "ReturnsTests" & Key) & "/"
+        Connection.tempPathForPdf = vFolder : Connection.tempPathForExcel = vFolder
+        Directory.CreateDirectory(vFolder)
+        Array.ForEach(Directory.GetFiles(vFolder), Sub(x) File.Delete(x))
+        Try
+            Harness.Invoke(f, vHandler, Nothing, EventArgs.Empty)
+        Catch ex As Reflection.TargetInvocationException When TypeOf ex.InnerException Is ComponentModel.Win32Exception
+        End Try
+        Dim vFile As String = Directory.GetFiles(vFolder, vPattern).Single
+        If Not File.ReadAllText(vFile).StartsWith("%PDF") Then Return File.ReadAllText(vFile)
+        Dim pdf As New iTextSharp.text.pdf.PdfReader(vFile)
+        Dim vContent = String.Concat(Enumerable.Range(1, pdf.NumberOfPages).Select(Function(n) Text.Encoding.GetEncoding(28591).GetString(pdf.GetPageContent(n))))
+        Return String.Concat(From m In Text.RegularExpressions.Regex.Matches(vContent, "\((.*?)\)Tj").Cast(Of Text.RegularExpressions.Match) Select m.Groups(1).Value)
+    End Function
+
     <Fact>
     Public Sub PendingListShowsReturnsDueWithin30DaysAndAnAcknowledgementSchedulesTheNextPeriod()
         Using h As New Harness()
@@ -89,6 +120,105 @@ Public Class ReturnsTests
             Assert.Equal("ACK" & Key, Harness.Scalar("SELECT AcknowladgeNo FROM CompanyReturnDetails WHERE CompID = " & a & " AND ReturnTypeID = " & gst & " AND AcknowladgeNo <> ''"))
             Assert.Equal(due.AddMonths(1), CDate(Harness.Scalar("SELECT DueDate FROM CompanyReturnDetails WHERE CompID = " & a & " AND ReturnTypeID = " & gst & " AND AcknowladgeNo = ''")))
             Assert.Equal(due.AddMonths(3), CDate(Harness.Scalar("SELECT DueDate FROM CompanyReturnDetails WHERE CompID = " & b & " AND ReturnTypeID = " & tds & " AND AcknowladgeNo = ''")))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PendingAmountListShowsTheAmountsOfFiledReturns()
+        Using h As New Harness()
+            Dim due As Date = Date.Today.AddDays(3)
+            Dim vat = NewReturnType("VAT " & Key, "Half-Yearly", due)
+            Dim grp = NewGroup("Amount " & Key)
+            Dim d = NewCompany("Deepa " & Key, "PD" & Key & "K", grp, vat)
+            NewCompany("Esha " & Key, "PE" & Key & "K", grp, vat)
+            Dim p As New frmPendingList : p.Show()
+            CheckReturns(p.lstReturns, vat) : p.LovGroup1.GAL_Tag = grp
+            Harness.Invoke(p, "cmdShow_Click", Nothing, EventArgs.Empty)
+            Dim r = RowOf(p.grd, 4, "PD" & Key & "K")
+            p.grd.Item(10, r).Value = "ACKH" & Key : p.grd.Item(11, r).Value = Format(Date.Today, "dd-MMM-yyyy")
+            ClickSave(p, r)
+            p.Close()
+            Assert.Equal(due.AddMonths(6), CDate(Harness.Scalar("SELECT DueDate FROM CompanyReturnDetails WHERE CompID = " & d & " AND AcknowladgeNo = ''")))
+
+            Dim f As New frmPendingAmountList : f.Show()
+            h.Seen.Clear()
+            Harness.Invoke(f, "cmdShow_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("Select Location from list", h.Seen.Single)
+            CheckReturns(f.lstReturns, vat) : f.LovGroup1.GAL_Tag = grp
+            Harness.Invoke(f, "cmdShow_Click", Nothing, EventArgs.Empty)
+            Dim rows = (From x As DataGridViewRow In f.grd.Rows Where Convert.ToString(x.Cells(8).Value) <> "").ToList
+            Assert.Equal("PD" & Key & "K", rows.Single.Cells(4).Value)
+            Assert.Equal(750D, CDec(rows.Single.Cells(10).Value))
+            Assert.Contains("PD" & Key & "K", Export(f, "ViewPDFToolStripMenuItem_Click", "DataGridViewExport.pdf"))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AdvanceTaxEntrySavesTheInstalmentsShowsThemAgainAndPrintsThem()
+        Using h As New Harness()
+            Dim c = NewCompany("Chetan " & Key, "PC" & Key & "K", NewGroup("Entry " & Key))
+            Dim f As New frmAdvanceTaxEntry : f.Show()
+            f.EditVoucher(c)
+            f.txtCAdvanceTax.Text = "10000" : f.txtQ1Deposite.Text = "1500" : f.txtQ1Date.Text = ""
+            h.Seen.Clear()
+            Harness.Invoke(f, "cmdSave_Click", Nothing, EventArgs.Empty)
+            Assert.DoesNotContain("Data Saved Sucessfully.", h.Seen.Single)
+            Assert.Equal(0, Harness.Scalar("SELECT COUNT(*) FROM AdvanceTaxDetails WHERE CompanyID = " & c))
+
+            SaveAdvanceTax(c, "10000", "1500")
+            Dim g As New frmAdvanceTaxEntry : g.Show()
+            g.EditVoucher(c)
+            Assert.True(Val(g.txtID.Text) > 0)
+            Assert.Equal({"10000", "1500", "3000", "1500"}, {Val(g.txtCAdvanceTax.Text).ToString, Val(g.txtQ1Deposite.Text).ToString, Val(g.txtQ2Amount.Text).ToString, Val(g.txtQ1Amount.Text).ToString})
+
+            Dim t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   For Each o In Application.OpenForms.OfType(Of frmPrintOptions).ToList
+                                       Harness.Invoke(o, "cmdPDF_Click", Nothing, EventArgs.Empty)
+                                   Next
+                               End Sub
+            t.Start()
+            Dim vText = Export(g, "PrintToolStripMenuItem_Click", "AdvanceTax*.pdf")
+            t.Dispose()
+            Assert.Contains("PC" & Key & "K", vText)
+            Assert.Contains("10000", vText)
+            g.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AdvanceTaxListShowsCompaniesWithAnAdvanceTaxReturnAndTheirInstalments()
+        Using h As New Harness()
+            Dim adv As Integer = Harness.Scalar("SELECT ISNULL(MAX(SNo), 0) FROM ReturnTypeMaster WHERE ReturnName = 'ADVANCE TAX'")
+            If adv = 0 Then adv = NewReturnType("ADVANCE TAX", "Quarterly", Date.Today)
+            Dim grp = NewGroup("Tax " & Key)
+            Dim c = NewCompany("Farid " & Key, "PF" & Key & "K", grp, adv)
+            NewCompany("Gita " & Key, "PG" & Key & "K", grp)
+            SaveAdvanceTax(c, "20000", "3000")
+
+            Dim f As New frmAdvanceTaxList : f.Show()
+            f.LovGroup1.GAL_Tag = grp
+            Harness.Invoke(f, "cmdShow_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(1, f.grd.Rows.Cast(Of DataGridViewRow).Count(Function(x) Not x.IsNewRow))
+            Assert.Equal({"PF" & Key & "K", "20000", "3000.00", "6000.00", "17000.00"},
+                         {f.grd.Item(4, 0).Value, Val(f.grd.Item(17, 0).Value).ToString, f.grd.Item(18, 0).Value, f.grd.Item(20, 0).Value, f.grd.Item(26, 0).Value})
+            Assert.Contains("PF" & Key & "K", Export(f, "ExportToExcelToolStripMenuItem_Click", "Elririo*.xls"))
+            Assert.Contains("PF" & Key & "K", Export(f, "ViewPDFToolStripMenuItem_Click", "DataGridViewExport.pdf"))
+
+            f.grdCols.Item(0, 4).Value = False
+            Harness.Invoke(f, "grdCols_CellEndEdit", f.grdCols, New DataGridViewCellEventArgs(0, 4))
+            Assert.False(f.grd.Columns("Pan").Visible)
+            Harness.Invoke(f, "SaveLayoutToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(27, Harness.Scalar("SELECT COUNT(*) FROM GridSettings WHERE FormName = 'frmAdvanceTaxList' AND UserID = " & Connection.CURRENT_USER_ID))
+            Harness.Invoke(f, "ResetLayoutToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(0, Harness.Scalar("SELECT COUNT(*) FROM GridSettings WHERE FormName = 'frmAdvanceTaxList'"))
+
+            h.Seen.Clear()
+            f.txtPAN.Text = "PG" & Key
+            Harness.Invoke(f, "cmdShow_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("There is no data", h.Seen.Single)
             f.Close()
         End Using
     End Sub
