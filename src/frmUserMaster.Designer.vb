@@ -67,10 +67,13 @@ Partial Class frmUserMaster
         Me.Label1 = New System.Windows.Forms.Label
         Me.txtSno = New System.Windows.Forms.TextBox
         Me.LovDepartment1 = New ReturnManagement.LovDepartment
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.LovUsers = New ReturnManagement.LovUsers
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.TableLayoutPanel1.SuspendLayout()
         Me.panelHeader.SuspendLayout()
         Me.ToolStrip1.SuspendLayout()
+        Me.Panel1.SuspendLayout()
         Me.Panel2.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -434,6 +437,8 @@ Partial Class frmUserMaster
         '
         'Panel1
         '
+        Me.Panel1.Controls.Add(Me.Label6)
+        Me.Panel1.Controls.Add(Me.LovUsers)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel1.Location = New System.Drawing.Point(3, 173)
         Me.Panel1.Name = "Panel1"
@@ -479,6 +484,22 @@ Partial Class frmUserMaster
         Me.LovDepartment1.Size = New System.Drawing.Size(179, 18)
         Me.LovDepartment1.TabIndex = 31
         '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(9, 9)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(99, 13)
+        Me.Label6.TabIndex = 0
+        Me.Label6.Text = "Copy Settings From"
+        '
+        'LovUsers
+        '
+        Me.LovUsers.Location = New System.Drawing.Point(120, 5)
+        Me.LovUsers.Name = "LovUsers"
+        Me.LovUsers.Size = New System.Drawing.Size(200, 20)
+        Me.LovUsers.TabIndex = 1
+        '
         'DataGridViewTextBoxColumn1
         '
         Me.DataGridViewTextBoxColumn1.Frozen = True
@@ -503,6 +524,8 @@ Partial Class frmUserMaster
         Me.panelHeader.PerformLayout()
         Me.ToolStrip1.ResumeLayout(False)
         Me.ToolStrip1.PerformLayout()
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
         Me.Panel2.ResumeLayout(False)
         Me.Panel2.PerformLayout()
         Me.ResumeLayout(False)
@@ -550,6 +573,7 @@ Partial Class frmUserMaster
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents cboUserType As System.Windows.Forms.ComboBox
     Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents LovDepartment As ReturnManagement.LovDepartment
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents LovUsers As ReturnManagement.LovUsers

@@ -53,7 +53,7 @@ Public Class frmUserMaster
         Next
 
     End Sub
-    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
 
         If MsgBox("Do you want to Exit?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "Exit") = MsgBoxResult.Yes Then
             Me.Close()
@@ -75,7 +75,7 @@ Public Class frmUserMaster
         sql = " INSERT INTO UserManagement(UserID,FormCaption,AddAllow,EditAllow,EditBeforePrintAllow,DeleteAllow,DeleteBeforePrintAllow" & _
                 " ,DisplayAllow,FormName,AllowUserID,MenuMasterID) " & _
                 " Select " & vUserID & ",FormCaption,AddAllow,EditAllow,EditBeforePrintAllow,DeleteAllow,DeleteBeforePrintAllow" & _
-                " ,DisplayAllow,FormName,AllowUserID,MenuMasterID  From UserManagement Where UserID  = " & Val(txtSno.Text)
+                " ,DisplayAllow,FormName,AllowUserID,MenuMasterID  From UserManagement Where UserID  = " & Val(LovUsers.GAL_Tag)
         cc.ExecuteNonQuery_Conn(vCmd, sql)
 
 
@@ -137,6 +137,7 @@ Public Class frmUserMaster
                 objUsers.Insert_Update(objUsers_prp, cmd, "Users_Insert")
                 voucherid = comman_cls_obj.GET_MAX_ID_CMD("Users", "Sno", "", cmd)
             End If
+            If Val(LovUsers.GAL_Tag) > 0 Then CopyUserSettings(voucherid, cmd)
 
             myTrans.Commit()
 
