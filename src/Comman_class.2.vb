@@ -382,9 +382,9 @@ Partial Public Class Comman_class
             vPremType = "DeleteAllow" : wrnMsg = "Delete this"
         End If
 
-        ' This reads galUserManagement rather than UserManagement. The column alias is irrelevant
+        ' The column alias is irrelevant
         ' because only the scalar value is used.
-        Dim vSql As String = " Select isnull(" & vPremType & ",'N') as AddAllow from galUserManagement Where FormName = '" & FormName & "' and USERID = " & CURRENT_USER_ID
+        Dim vSql As String = " Select isnull(" & vPremType & ",'N') as AddAllow from UserManagement Where FormName = '" & FormName & "' and USERID = " & CURRENT_USER_ID
         Dim vChk As String = Convert.ToString(comman_cls_obj.Execute_Scalar(vSql))
 
         If vChk = "Y" Then
