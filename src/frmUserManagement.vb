@@ -375,7 +375,7 @@ Public Class frmUserManagement
             End If
 
 
-            sql = " Select g.*,u.UserName From galUserManagement g left outer join Users u on g.UserID =u.Sno  Where g.MenuMasterID = " & Val(LovGalMenusUserWise.GAL_Tag)
+            sql = " Select g.*,u.UserName From UserManagement g left outer join Users u on g.UserID =u.Sno  Where g.MenuMasterID = " & Val(LovGalMenusUserWise.GAL_Tag)
             sql = sql & cc.getWildCardSQLTextBox("u.UserName", LovUsersUserWise.txtUserName)
             ds = cc.Return_DataSet(sql)
             If ds.Tables(0).Rows.Count <> 0 Then
@@ -527,7 +527,7 @@ Public Class frmUserManagement
                 Next
                 If Val(LovGalMenus.GAL_Tag) <> 0 Then
                     For r As Integer = 0 To grdMenu.Rows.Count - 1
-                        If grdMenu.Item(enm_grdMenu.FormName, r).Value <> Trim(LovGalMenus.GAL_Text) Then
+                        If grdMenu.Item(enm_grdMenu.FormCaption, r).Value <> Trim(LovGalMenus.GAL_Text) Then
                             grdMenu.Rows(r).Visible = False
                         End If
 
@@ -769,7 +769,7 @@ Public Class frmUserManagement
             cmd.Transaction = tran
             cmd.Connection = conn
 
-            sql = " Update GalUserManagement Set AddAllow = '" & grdUserWise.Item(grdUserEnum.AddAllow, r).Value & "' ," & _
+            sql = " Update UserManagement Set AddAllow = '" & grdUserWise.Item(grdUserEnum.AddAllow, r).Value & "' ," & _
             " EditAllow = '" & grdUserWise.Item(grdUserEnum.EditAllow, r).Value & "' ," & _
             " EditBeforePrintAllow = '" & grdUserWise.Item(grdUserEnum.EditBeforePrintAllow, r).Value & "' ," & _
             " DeleteAllow = '" & grdUserWise.Item(grdUserEnum.DeleteAllow, r).Value & "' ," & _
@@ -779,7 +779,7 @@ Public Class frmUserManagement
 
             k = cc.ExecuteNonQuery_Conn(cmd, sql)
             If k = 0 Then
-                sql = " INSERT INTO galUserManagement " & _
+                sql = " INSERT INTO UserManagement " & _
             " (" & _
             "UserID" & _
             ",FormCaption" & _
