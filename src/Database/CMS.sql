@@ -93,24 +93,6 @@ CREATE TABLE UserManagement (
 );
 GO
 
-/* Menu-wise rights of the user management screen (read and written by its
-   "menu wise" tab). */
-CREATE TABLE galUserManagement (
-    Sno int IDENTITY(1,1) PRIMARY KEY,
-    UserID int NULL,
-    FormCaption varchar(200) NULL,
-    AddAllow varchar(1) NULL DEFAULT 'N',
-    EditAllow varchar(1) NULL DEFAULT 'N',
-    EditBeforePrintAllow varchar(1) NULL DEFAULT 'N',
-    DeleteAllow varchar(1) NULL DEFAULT 'N',
-    DeleteBeforePrintAllow varchar(1) NULL DEFAULT 'N',
-    DisplayAllow varchar(1) NULL DEFAULT 'N',
-    FormName varchar(200) NULL,
-    AllowUserID int NULL,
-    MenuMasterID int NULL
-);
-GO
-
 CREATE TABLE SpecialPermissionsMaster (
     Sno int IDENTITY(1,1) PRIMARY KEY,
     MenuMasterID int NULL,
