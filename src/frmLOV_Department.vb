@@ -84,7 +84,7 @@ Public Class frmLOV_Department
         comman_cls_obj.GetGridSettings(Me, grdDetail)
     End Sub
 
-    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         If MsgBox("Do you want to exit entry", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "Warring") = MsgBoxResult.Yes Then
             Me.Close()
         End If
@@ -139,7 +139,7 @@ Public Class frmLOV_Department
         End Try
     End Sub
 
-    Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
         SearchValues(txtDeptName.Text)
     End Sub
 
