@@ -154,6 +154,7 @@ Public Class frmLOV_DB_Tables
                 propTableName = Mid(propTableName, 1, propTableName.Length - 1)
             End If
         End If
+        Me.DialogResult = DialogResult.OK
         Me.Hide()
     End Sub
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click

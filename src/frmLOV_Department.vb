@@ -248,6 +248,7 @@ Public Class frmLOV_Department
 
             End With
         End If
+        Me.DialogResult = DialogResult.OK
         ' The form is hidden rather than closed, so the calling screen can still read propDeptName
         ' and propDeptID from it.
         Me.Hide()

@@ -122,6 +122,7 @@ Public Class frmLOV_GalMenus
         propMenuName = CStr(grd.Item(grdEnum.MenuName, grd.CurrentRow.Index).Value)
         'Initializing MenuID Property
         propID = CInt(grd.Item(grdEnum.ID, grd.CurrentRow.Index).Value)
+        Me.DialogResult = DialogResult.OK
         'Hide the Form
         Me.Hide()
     End Sub

@@ -181,6 +181,7 @@ Public Class frmLOV_Users
         propFullName = grd.Item(grdEnumUsers.UserFullName, grd.CurrentRow.Index).Value
         propMailAddress = grd.Item(grdEnumUsers.MailAddress, grd.CurrentRow.Index).Value
         propUserID = grd.Item(grdEnumUsers.UserID, grd.CurrentRow.Index).Value
+        Me.DialogResult = DialogResult.OK
         ' The form is hidden rather than closed so the caller can still read the chosen user's
         ' properties.
         Me.Hide()
