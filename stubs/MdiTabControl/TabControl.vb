@@ -286,6 +286,8 @@ Namespace MdiTabControl
             Dim tabs As WinForms.TabControl = TryCast(Parent, WinForms.TabControl)
             If tabs Is Nothing Then Return
             Dim index As Integer = tabs.TabPages.IndexOf(Me)
+            ' Mono reads the selected page while this one leaves, so the selection must not be on the last page.
+            If tabs.TabCount > 1 AndAlso tabs.SelectedIndex = tabs.TabCount - 1 Then tabs.SelectedIndex = tabs.TabCount - 2
             tabs.TabPages.Remove(Me)
             If tabs.TabCount > 0 Then
                 ' Select the neighbour and make sure its page is shown (Mono may leave it hidden).
