@@ -288,6 +288,8 @@ Namespace MdiTabControl
             ' The only page: no tab is selected first, else Mono's removal reads the gone page and fails.
             If tabs.TabCount = 1 Then tabs.SelectedIndex = -1
             Dim index As Integer = tabs.TabPages.IndexOf(Me)
+            ' Mono reads the selected page while this one leaves, so the selection must not be on the last page.
+            If tabs.TabCount > 1 AndAlso tabs.SelectedIndex = tabs.TabCount - 1 Then tabs.SelectedIndex = tabs.TabCount - 2
             tabs.TabPages.Remove(Me)
             If tabs.TabCount > 0 Then
                 ' Select the neighbour and make sure its page is shown (Mono may leave it hidden).
