@@ -197,7 +197,7 @@ Partial Class frmLOV_ChartedAccountant
         Me.cmdAddNew.Text = "AddNew"
         Me.cmdAddNew.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.cmdAddNew.UseVisualStyleBackColor = False
-        Me.cmdAddNew.Visible = False
+        Me.cmdAddNew.Visible = True
         '
         'Label2
         '
