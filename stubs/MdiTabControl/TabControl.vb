@@ -294,11 +294,11 @@ Namespace MdiTabControl
         Private Sub Form_Gone(ByVal sender As Object, ByVal e As EventArgs)
             Dim tabs As WinForms.TabControl = TryCast(Parent, WinForms.TabControl)
             If tabs Is Nothing Then Return
+            ' The only page: no tab is selected first, else Mono's removal reads the gone page and fails.
+            If tabs.TabCount = 1 Then tabs.SelectedIndex = -1
             Dim index As Integer = tabs.TabPages.IndexOf(Me)
-            ' The active control leaves the page first: Mono moves an active control lost with a removed
-            ' page to the tab control while its selected index still names the page, which throws for the last page.
-            Dim host As ContainerControl = TryCast(tabs.GetContainerControl(), ContainerControl)
-            If host IsNot Nothing AndAlso (host.ActiveControl Is Me OrElse Contains(host.ActiveControl)) Then host.ActiveControl = tabs
+            ' Mono reads the selected page while this one leaves, so the selection must not be on the last page.
+            If tabs.TabCount > 1 AndAlso tabs.SelectedIndex = tabs.TabCount - 1 Then tabs.SelectedIndex = tabs.TabCount - 2
             tabs.TabPages.Remove(Me)
             If tabs.TabCount > 0 Then
                 ' Select the neighbour and make sure its page is shown (Mono may leave it hidden).
