@@ -528,9 +528,11 @@ SaveGridError:
         Return vLines
     End Function
     Public Function chk_Null_Value(ByVal vValue As Object, ByVal vType As String) As Object
-        ' A NULL gives "" for "S" and 0 for "N"; any other value comes back as it is.
+        ' A NULL gives "" for "S", 0 for "N" and MinDate for "D"; any other value comes back as it is.
         If IsDBNull(vValue) OrElse IsNothing(vValue) Then
-            If vType = "N" Then Return 0 Else Return ""
+            If vType = "N" Then Return 0
+            If vType = "D" Then Return CDate(MinDate)
+            Return ""
         End If
         Return vValue
     End Function

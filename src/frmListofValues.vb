@@ -44,8 +44,11 @@ Public Class frmListofValues
         txtSearch.Focus()
     End Sub
 
-    Private Sub txtSearch_KeyUp(sender As Object, e As KeyEventArgs) Handles txtSearch.KeyUp
-        If e.KeyCode = Keys.Enter OrElse e.KeyCode = Keys.Down OrElse e.KeyCode = Keys.Up Then Exit Sub
+    ''' <summary>
+    ''' Only what is typed here narrows the list; the text the caller sets before showing it doesn't.
+    ''' </summary>
+    Private Sub txtSearch_TextChanged(sender As Object, e As EventArgs) Handles txtSearch.TextChanged
+        If Not Me.Visible Then Exit Sub
         dtValues.DefaultView.RowFilter = "Convert(" & vFieldName & ", 'System.String') LIKE '%" & txtSearch.Text.Replace("'", "''") & "%'"
     End Sub
 

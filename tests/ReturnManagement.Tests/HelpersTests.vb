@@ -2,13 +2,14 @@ Imports ReturnManagement
 
 Public Class HelpersTests
     <Fact>
-    Public Sub NullValuesBecomeEmptyTextOrZero()
+    Public Sub NullValuesBecomeEmptyTextZeroOrTheFirstDate()
         Using New Harness()
             Dim cc = Connection.comman_cls_obj
             Assert.Equal("", cc.chk_Null_Value(DBNull.Value, "S"))
             Assert.Equal(0, cc.chk_Null_Value(DBNull.Value, "N"))
             Assert.Equal("x", cc.chk_Null_Value("x", "S"))
             Assert.Equal(5, cc.chk_Null_Value(5, "N"))
+            Assert.Equal(#1/1/1900#, cc.chk_Null_Value(DBNull.Value, "D"))
         End Using
     End Sub
 

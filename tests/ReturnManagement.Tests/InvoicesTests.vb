@@ -140,7 +140,7 @@ Public Class InvoicesTests
             Dim t As New Timer With {.Interval = 100}
             AddHandler t.Tick, Sub()
                                    For Each o In Application.OpenForms.OfType(Of frmListofValues).Where(Function(x) x.Visible).ToList
-                                       o.txtSearch.Text = "invem4444d" : Harness.Invoke(o, "txtSearch_KeyUp", o.txtSearch, New KeyEventArgs(Keys.D))
+                                       o.txtSearch.Text = "invem4444d"
                                        Harness.Invoke(o, "frmListofValues_KeyDown", o, New KeyEventArgs(Keys.Enter))
                                        If o.Visible Then o.Close()
                                    Next
