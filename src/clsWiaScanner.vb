@@ -29,8 +29,9 @@ Public Class clsWiaScanner
                     For x = 1 To 50
 
                         ' Each page gets a new temp name, used both as its file path and as its
-                        ' ImgList key.
-                        tempName = Connection.SERVER_FOLDER_ADDRESS & "\" & Connection.GetTempName("Temp") & ".Jpeg"
+                        ' ImgList key; joined with the system's separator, as Image.Save and the
+                        ' preview's Image.FromFile hand the path to the native image library as is.
+                        tempName = Path.Combine(Connection.SERVER_FOLDER_ADDRESS, Connection.GetTempName("Temp") & ".Jpeg")
                         Img = DirectCast(Scanner.Items(1).Transfer(format), WIA.ImageFile)
                         bt = DirectCast(Img.FileData.BinaryData, Byte())
                         Dim img1 As New MemoryStream(bt)
