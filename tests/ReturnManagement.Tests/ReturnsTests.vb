@@ -184,7 +184,7 @@ Public Class ReturnsTests
             t.Dispose()
             Assert.Contains("PC" & Key & "K", vText)
             Assert.Contains("10000", vText)
-            g.Close()
+            f.Close() : g.Close()
         End Using
     End Sub
 
@@ -220,6 +220,79 @@ Public Class ReturnsTests
             Harness.Invoke(f, "cmdShow_Click", Nothing, EventArgs.Empty)
             Assert.Equal("There is no data", h.Seen.Single)
             f.Close()
+        End Using
+    End Sub
+
+    ' Answers the dialog of that title, once it opens, with the handler given.
+    Private Shared Function Answer(vTitle As String, vAnswer As Action(Of Form)) As Timer
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Text = vTitle AndAlso x.Visible)
+                               If d IsNot Nothing Then t.Stop() : vAnswer(d) : d.DialogResult = DialogResult.OK
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    <Fact>
+    Public Sub RecordListMakesTheAssesseeFolderListsItsYearsAndFilesAndAddsAnExcelFile()
+        Using h As New Harness()
+            Connection.SERVER_FOLDER_ADDRESS = Path.Combine(Path.GetTempPath(), "ReturnsRecords" & Key)
+            Dim grp = NewGroup("Records " & Key)
+            Dim c = NewCompany("Hari " & Key, "PH" & Key & "K", grp)
+            Dim f As New frmRecordList : f.Show()
+            Dim rg = RowOf(f.grdGroup, 1, "Records " & Key)
+            f.grdGroup.CurrentCell = f.grdGroup.Item(1, rg)
+            Harness.Invoke(f, "grdGroup_CellMouseClick", f.grdGroup, New DataGridViewCellMouseEventArgs(1, rg, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+            Assert.Equal("PH" & Key & "K", f.grd.Item(2, 0).Value)
+            f.grd.CurrentCell = f.grd.Item(1, 0)
+            Dim vAssessee As String = Path.Combine(Connection.SERVER_FOLDER_ADDRESS, grp.ToString, c.ToString)
+            Harness.Invoke(f, "grd_CellMouseClick", f.grd, New DataGridViewCellMouseEventArgs(1, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+            Assert.True(Directory.Exists(vAssessee))
+            Directory.CreateDirectory(Path.Combine(vAssessee, "2026-27"))
+            File.WriteAllText(Path.Combine(vAssessee, "2026-27", "ITR.txt"), "filed")
+            Harness.Invoke(f, "grd_CellMouseClick", f.grd, New DataGridViewCellMouseEventArgs(1, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+            Assert.Equal("2026-27", f.lstyears.Items(0).ToString)
+            f.lstyears.SelectedIndex = 0
+            Harness.Invoke(f, "lstyears_Click", f.lstyears, EventArgs.Empty)
+            Assert.Equal("ITR.txt", f.grdFiles.Item(1, 0).Value)
+
+            h.Seen.Clear()
+            Dim t = Answer("Enter File Name", Sub(d) d.Controls.OfType(Of TextBox).Single.Text = "")
+            Harness.Invoke(f, "NewExcelFileToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+            Assert.Equal("Invalid Name", h.Seen.First)
+            t = Answer("Enter File Name", Sub(d) d.Controls.OfType(Of TextBox).Single.Text = "Ledger")
+            Harness.Invoke(f, "NewExcelFileToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+            Assert.True(File.Exists(Path.Combine(vAssessee, "2026-27", "Ledger.xls")))
+
+            t = Answer("frmScanDocuments", Sub(d)
+                                                Assert.Equal(f.lblCurrentPath.Text, CType(d, frmScanDocuments).lblPath.Text)
+                                            End Sub)
+            Harness.Invoke(f, "cmdScanDocuments_Click", Nothing, EventArgs.Empty)
+            Assert.False(t.Enabled)
+            f.Close()
+            Directory.Delete(Connection.SERVER_FOLDER_ADDRESS, True)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ScanDocumentsScansTheFeederAndSavesThePagesAsOnePdf()
+        Using h As New Harness()
+            Connection.SERVER_FOLDER_ADDRESS = Path.Combine(Path.GetTempPath(), "ReturnsScans" & Key)
+            Directory.CreateDirectory(Connection.SERVER_FOLDER_ADDRESS)
+            Connection.Current_Scan_Account_Path = Connection.SERVER_FOLDER_ADDRESS
+            Dim f As New frmScanDocuments : f.Show()
+            Assert.Equal("Stand-in Scanner", f.lstDevicelist.Items.Cast(Of String).Single)
+            Harness.Invoke(f, "cmdScanDocuments_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(2, f.lstDocuments.Items.Count)
+            Assert.True(File.Exists(CStr(f.lstDocuments.Items(1))), CStr(f.lstDocuments.Items(1)))
+            f.lstDocuments.SelectedIndex = 0
+            Assert.NotNull(f.PictureBox1.Image)
+            f.txtFileName.Text = "Return" & Key
+            Harness.Invoke(f, "cmdSaveFiles_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(2, New iTextSharp.text.pdf.PdfReader(Path.Combine(Connection.SERVER_FOLDER_ADDRESS, "Return" & Key & ".Pdf")).NumberOfPages)
+            f.Close()
+            Directory.Delete(Connection.SERVER_FOLDER_ADDRESS, True)
         End Using
     End Sub
 End Class
