@@ -42,7 +42,8 @@ Module StartUp
         With ConfigurationManager.AppSettings
             CURRENT_USER_MAILSERVER = .Item("MailServer")
             CURRENT_USER_EPASSWORD = .Item("MailPassword")
-            SERVER_FOLDER_ADDRESS = .Item("ServerFolderAddress")
+            ' A relative server folder is taken as under the program's folder; Mono maps the code's backslashes only in full paths.
+            SERVER_FOLDER_ADDRESS = IO.Path.Combine(Application.StartupPath, .Item("ServerFolderAddress"))
             CURRENT_COMP_NAME = .Item("CompanyName")
             CURRENT_COMP_ADDRESS = .Item("CompanyAddress")
             CURRENT_COMP_GSTIN = .Item("CompanyGSTIN")
