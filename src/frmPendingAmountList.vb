@@ -286,6 +286,12 @@ Public Class frmPendingAmountList
 
     End Sub
 
+    Private Sub ExportToExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToExcelToolStripMenuItem.Click
+        Dim EX As New clsExcel
+        CopyGridDataToClipBoard(Me.grd, "PENDING AMOUNT LIST", YEAR_FROM, YEAR_TO, "")
+        EX.ExporttoExcelFile()
+    End Sub
+
     Private Sub ViewPDFToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewPDFToolStripMenuItem.Click
         Dim r As New ExportGridToPdf
         r.Export(Me.grd, "PENDING AMOUNT LIST")

@@ -150,6 +150,7 @@ Public Class ReturnsTests
             Dim rows = (From x As DataGridViewRow In f.grd.Rows Where Convert.ToString(x.Cells(8).Value) <> "").ToList
             Assert.Equal("PD" & Key & "K", rows.Single.Cells(4).Value)
             Assert.Equal(750D, CDec(rows.Single.Cells(10).Value))
+            Assert.Contains("PD" & Key & "K" & vbTab & "VAT " & Key, Export(f, "ExportToExcelToolStripMenuItem_Click", "Elririo*.xls"))
             Assert.Contains("PD" & Key & "K", Export(f, "ViewPDFToolStripMenuItem_Click", "DataGridViewExport.pdf"))
             f.Close()
         End Using
