@@ -3,7 +3,7 @@
 # first start) and the program; under Xvfb on :99 when there is no display.
 set -euo pipefail
 cd "$(dirname "$0")"
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=en_IN.UTF-8
 dotnet build ReturnManagement.slnx -nologo -v q
 pids=()
 trap 'kill "${pids[@]}" 2>/dev/null || true' EXIT

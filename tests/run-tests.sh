@@ -3,7 +3,7 @@
 # the SQL Server stand-in on a fresh database, and runs the tests under Mono.
 set -euo pipefail
 cd "$(dirname "$0")/.."
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=en_IN.UTF-8
 dotnet build ReturnManagement.slnx -nologo -v q
 work=$(mktemp -d)
 pids=()
