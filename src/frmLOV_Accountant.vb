@@ -193,7 +193,7 @@ Public Class frmLOV_Accountant
 
 
 
-        ' The form is hidden rather than closed, so the instance and its property values stay
+        ' Closing a dialog does not dispose it, so the instance and its property values stay
         ' available to the caller.
         Me.Close()
     End Sub
