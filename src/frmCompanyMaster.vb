@@ -141,6 +141,8 @@ Public Class frmCompanyMaster
         txtBankIFSCCode.Clear()
         txtBankAccountNo.Clear()
         txtBankAccountType.Clear()
+        txtBankUserID.Clear()
+        txtBankPassword.Clear()
         chkDeActivate.Checked = False
         fill_FeeSetupGrid(0, False)
     End Sub
