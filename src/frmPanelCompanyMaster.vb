@@ -177,6 +177,12 @@ Public Class frmPanelCompanyMaster
                 If Val(grd.Item(grdEnum.ID, e.RowIndex).Value) = 0 Then
                     Exit Sub
                 End If
+                ' The company master asks, then deletes the company with its returns.
+                comman_cls_obj.AddFormTab(frmCompanyMaster)
+                frmCompanyMaster.EditVoucher(Val(grd.Item(grdEnum.ID, e.RowIndex).Value))
+                frmCompanyMaster.cmdDelete.PerformClick()
+                frmCompanyMaster.Close()
+                ShowData()
             End If
         ElseIf e.ColumnIndex = grdEnum.DeActivate Then ' Disable
             If comman_cls_obj.GetFormPermission("DELETE", frmCompanyMaster.Name, "Y") = True Then
