@@ -4,7 +4,7 @@ Imports ReturnManagement
 Public Class CompanyTests
     Private Shared ReadOnly Key As String = DateTime.Now.ToString("HHmmssfff")
 
-    ' A master row of the test's own (group, CA, advocate, accountant), named with Key.
+    ' A master row of the test's own (group, CA, advocate, accountant, bank), named with Key.
     Private Shared Function NewRow(vTable As String, vName As String) As Integer
         Connection.comman_cls_obj.ExecuteNonQuery("INSERT INTO " & vTable & " (Name) VALUES ('" & vName & "')")
         Return Harness.Scalar("SELECT MAX(SNo) FROM " & vTable & " WHERE Name = '" & vName & "'")
@@ -27,7 +27,7 @@ Public Class CompanyTests
         f.grd.EndEdit()
     End Sub
 
-    ' A company typed into the company master (type Proprietor) and saved with the given returns ticked.
+    ' A company typed into the company master (type Proprietor) and saved, with a return ticked when given.
     Private Shared Function NewCompany(vName As String, vPan As String, vGroupID As Integer, Optional vMore As Action(Of frmCompanyMaster) = Nothing, Optional vReturnID As Integer = 0) As Integer
         Dim f As New frmCompanyMaster : f.Show()
         f.cboType.SelectedIndex = 0
