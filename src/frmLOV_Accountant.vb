@@ -193,9 +193,10 @@ Public Class frmLOV_Accountant
 
 
 
-        ' Closing a dialog does not dispose it, so the instance and its property values stay
+        ' The form is hidden rather than closed, so the instance and its property values stay
         ' available to the caller.
-        Me.Close()
+        Me.DialogResult = DialogResult.OK
+        Me.Hide()
     End Sub
 
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click

@@ -170,7 +170,8 @@ Public Class frmLOV_Advovates
             If propID <> "" Then propID = Mid(propID, 1, propID.Length - 1)
             If propAdvocateName <> "" Then propAdvocateName = Mid(propAdvocateName, 1, propAdvocateName.Length - 1)
         End If
-        Me.Close()
+        Me.DialogResult = DialogResult.OK
+        Me.Hide()
     End Sub
 
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click

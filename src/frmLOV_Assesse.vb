@@ -196,7 +196,8 @@ Public Class frmLOV_Assesse
                 propAssesseName = Mid(propAssesseName, 1, propAssesseName.Length - 1)
             End If
         End If
-        Me.Close()
+        Me.DialogResult = DialogResult.OK
+        Me.Hide()
     End Sub
 
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click

@@ -152,7 +152,8 @@ Public Class frmLOV_BankMaster
             If propBankName <> "" Then propBankName = Mid(propBankName, 1, propBankName.Length - 1)
 
         End If
-        Me.Close()
+        Me.DialogResult = DialogResult.OK
+        Me.Hide()
     End Sub
     Private Sub cmdSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSearch.Click
         SearchValues()

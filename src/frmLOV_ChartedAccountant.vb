@@ -186,7 +186,8 @@ Public Class frmLOV_ChartedAccountant
                 propCAName = Mid(propCAName, 1, propCAName.Length - 1)
             End If
         End If
-        Me.Close()
+        Me.DialogResult = DialogResult.OK
+        Me.Hide()
     End Sub
 
     Private Sub cmdSearch_Click(sender As System.Object, e As System.EventArgs) Handles cmdSearch.Click

@@ -152,7 +152,8 @@ Public Class frmLOV_Groups
             If propID <> "" Then propID = Mid(propID, 1, propID.Length - 1)
             If propGroupName <> "" Then propGroupName = Mid(propGroupName, 1, propGroupName.Length - 1)
         End If
-        Me.Close()
+        Me.DialogResult = DialogResult.OK
+        Me.Hide()
     End Sub
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
         SearchValues()
