@@ -14,9 +14,10 @@ if [ -z "${DISPLAY:-}" ]; then
 fi
 mono stubs/SqlServer/bin/Debug/net48/SqlServerStandIn.exe --port 1433 --db "$work/cms.db" --script src/Database/CMS.sql >"$work/sqlserver.log" 2>&1 & pids+=($!)
 for _ in $(seq 1 100); do (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null && break; sleep 0.2; done
+runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 cd tests/ReturnManagement.Tests/bin/Debug/net48
 set +e
-timeout 1200 mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" ReturnManagement.Tests.dll -noshadow -parallel none | tee "$work/xunit.txt"
+timeout 1200 mono "$runner" ReturnManagement.Tests.dll -noshadow -parallel none | tee "$work/xunit.txt"
 rc=${PIPESTATUS[0]}
 set -e
 total=$(grep -oE 'Total: [0-9]+' "$work/xunit.txt" | tail -1 | grep -oE '[0-9]+' || echo 0)
