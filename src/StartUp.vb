@@ -42,8 +42,9 @@ Module StartUp
         With ConfigurationManager.AppSettings
             CURRENT_USER_MAILSERVER = .Item("MailServer")
             CURRENT_USER_EPASSWORD = .Item("MailPassword")
-            ' A relative server folder is taken as under the program's folder; Mono maps the code's backslashes only in full paths.
+            ' A relative server or update folder is taken as under the program's folder; Mono maps the code's backslashes only in full paths.
             SERVER_FOLDER_ADDRESS = IO.Path.Combine(Application.StartupPath, .Item("ServerFolderAddress"))
+            CURRENT_USER_FILE_UPDATE_PATH = IO.Path.Combine(Application.StartupPath, .Item("UpdateFolderAddress"))
             CURRENT_COMP_NAME = .Item("CompanyName")
             CURRENT_COMP_ADDRESS = .Item("CompanyAddress")
             CURRENT_COMP_GSTIN = .Item("CompanyGSTIN")
