@@ -295,6 +295,12 @@ Public Class frmCompanyMasterDashboard
         obj.Export(grd, "COMPANY LIST")
     End Sub
 
+    Private Sub ExportToExcelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportToExcelToolStripMenuItem.Click
+        Dim EX As New clsExcel
+        CopyGridDataToClipBoard(grd, "COMPANY LIST", YEAR_FROM, YEAR_TO, "")
+        EX.ExporttoExcelFile()
+    End Sub
+
     Private Sub grdAccountant_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdAccountant.CellContentClick
     End Sub
 

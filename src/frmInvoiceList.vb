@@ -97,9 +97,9 @@ Public Class frmInvoiceList
         If MsgBox("Do you want to Exit?", vbYesNo + vbInformation + vbDefaultButton1, "Exit") = vbYes Then Me.Close()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
-        If comman_cls_obj.GetFormPermission("ADD", frmAdvanceTaxEntry.Name, "Y") = True Then
-            frmAdvanceTaxEntry.Close()
-            comman_cls_obj.AddFormTab(frmAdvanceTaxEntry)
+        If comman_cls_obj.GetFormPermission("ADD", frmSaleInvoice.Name, "Y") = True Then
+            frmSaleInvoice.Close()
+            comman_cls_obj.AddFormTab(frmSaleInvoice)
         End If
     End Sub
     Private Sub cmdShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShow.Click
@@ -132,6 +132,12 @@ Public Class frmInvoiceList
     Private Sub ViewPDFToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewPDFToolStripMenuItem.Click
         Dim expgrid As ExportGridToPdf = New ExportGridToPdf
         expgrid.Export(grd, "INVOICE LIST")
+    End Sub
+
+    Private Sub ExportToExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToExcelToolStripMenuItem.Click
+        Dim EX As New clsExcel
+        CopyGridDataToClipBoard(grd, "INVOICE LIST", YEAR_FROM, YEAR_TO, "")
+        EX.ExporttoExcelFile()
     End Sub
 
     Private Sub grd_CellMouseDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles grd.CellMouseDoubleClick

@@ -260,6 +260,12 @@ Public Class frmPanelCompanyMaster
         rpt.Export(grd, "COMPANY LIST")
     End Sub
 
+    Private Sub ExportToExcelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportToExcelToolStripMenuItem.Click
+        Dim EX As New clsExcel
+        CopyGridDataToClipBoard(grd, "COMPANY LIST", YEAR_FROM, YEAR_TO, "")
+        EX.ExporttoExcelFile()
+    End Sub
+
     Private Sub txtPAN_KeyDown(sender As Object, e As KeyEventArgs) Handles txtPAN.KeyDown
         If e.KeyCode = Keys.Enter Then
             ShowData()

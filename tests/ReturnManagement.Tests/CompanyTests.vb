@@ -225,6 +225,8 @@ Public Class CompanyTests
             Assert.Equal({"Kim " & Key, "Lal " & Key}, Names(b.grd, 2))
             Dim pdf = ExportPdf(b)
             Assert.Contains("Kim " & Key, pdf) : Assert.Contains("Lal " & Key, pdf)
+            Dim xls = ReturnsTests.Export(b, "ExportToExcelToolStripMenuItem_Click", "Elririo*.xls")
+            Assert.Contains("Kim " & Key, xls) : Assert.Contains("Lal " & Key, xls)
             Harness.Invoke(b, "grd_CellDoubleClick", b.grd, New DataGridViewCellEventArgs(2, 0))
             Dim m = Global.ReturnManagement.My.MyProject.Forms.frmCompanyMaster
             Assert.Equal({k.ToString, "Acc5 " & Key}, {m.txtID.Text, m.Lov_Accountant1.GAL_Text})

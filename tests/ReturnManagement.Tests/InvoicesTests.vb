@@ -97,6 +97,10 @@ Public Class InvoicesTests
             Dim started = Now.AddSeconds(-1)
             Record.Exception(Sub() Harness.Invoke(l, "ViewPDFToolStripMenuItem_Click", Nothing, EventArgs.Empty))
             Assert.True(File.GetLastWriteTime(tempPathForPdf & "DataGridViewExport.pdf") >= started)
+            Harness.Invoke(l, "cmdAdd_Click", Nothing, EventArgs.Empty)
+            Dim added = Global.ReturnManagement.My.MyProject.Forms.frmSaleInvoice
+            Assert.Same(added, Application.OpenForms.OfType(Of frmSaleInvoice).Last)
+            Assert.Equal("", added.txtInvoiceID.Text) : added.Close()
             l.Close()
         End Using
     End Sub

@@ -67,7 +67,7 @@ Public Class ReturnsTests
     ' Runs an export as its menu does, into a folder of the test's own, and returns the text of the
     ' file written (a PDF's shown strings run together). Opening the file afterwards fails where
     ' no program is registered for it, the file being written by then.
-    Private Shared Function Export(f As Form, vHandler As String, vPattern As String) As String
+    Friend Shared Function Export(f As Form, vHandler As String, vPattern As String) As String
         Dim vFolder As String = Path.Combine(Path.GetTempPath(), "ReturnsTests" & Key) & "/"
         Connection.tempPathForPdf = vFolder : Connection.tempPathForExcel = vFolder
         Directory.CreateDirectory(vFolder)
