@@ -400,6 +400,7 @@ Partial Public Class Comman_class
     ''' name.
     ''' </summary>
     Public Sub ExportToExcelFromDatatable(ByVal tb_excel As DataTable, ByVal Heading As String)
+        Dim xl_app As Excel.Application = Nothing
         Try
 
             ''not a necessary part
@@ -407,7 +408,7 @@ Partial Public Class Comman_class
             Dim HeadName As String = Heading
             ''till here
 
-            Dim xl_app As New Excel.Application
+            xl_app = New Excel.Application
             Dim workbook As Excel.Workbook = xl_app.Workbooks.Add
             Dim worksheet As Excel.Worksheet = workbook.ActiveSheet
             With tb_excel
@@ -445,6 +446,7 @@ Partial Public Class Comman_class
             Try
                 Dim fs As IO.FileStream = IO.File.OpenWrite(vPath)
                 fs.Close()
+                IO.File.Delete(vPath)
             Catch ex As Exception
                 fileSave = False
             End Try
@@ -456,6 +458,17 @@ Partial Public Class Comman_class
             xl_app.Visible = True
 
         Catch ex As Exception
+            If xl_app IsNot Nothing Then
+                Try
+                    If Not xl_app.Visible Then
+                        xl_app.DisplayAlerts = False
+                        xl_app.Quit()
+                        System.Runtime.InteropServices.Marshal.ReleaseComObject(xl_app)
+                    End If
+                Catch
+                End Try
+            End If
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -53,6 +53,9 @@ Namespace Microsoft.Office.Interop.Excel
         ''' <summary>Kept only: there is no window to show.</summary>
         Public Property Visible As Boolean
 
+        ''' <summary>Kept only: there are no prompts to show.</summary>
+        Public Property DisplayAlerts As Boolean
+
         ''' <summary>Closes every workbook without saving.</summary>
         Public Sub Quit()
             _workbooks.Clear()
