@@ -67,6 +67,7 @@ Partial Public Class Comman_class
             Try
                 Dim strm As System.IO.FileStream = System.IO.File.OpenWrite(path)
                 strm.Close()
+                System.IO.File.Delete(path)
             Catch ex As Exception
                 ExFileExist = False
             End Try
@@ -203,7 +204,7 @@ Partial Public Class Comman_class
     End Sub
     Public Sub CheckMaskDate(ByVal vGrid As DataGridView, ByVal vCol As Integer, ByVal vRow As Integer, ByVal vMsg As String)
 
-        If Not String.IsNullOrEmpty(vGrid(vCol, vRow).Value.ToString().Replace("/", "").Trim()) Then
+        If Not String.IsNullOrEmpty(Convert.ToString(vGrid(vCol, vRow).Value).Replace("/", "").Trim()) Then
 
             'Check the masked text to see if it is a valid date
             If Not Reg_Exp_Date.IsMatch(vGrid(vCol, vRow).Value.ToString()) Then
@@ -324,10 +325,11 @@ Partial Public Class Comman_class
         Try
             Dim request As System.Net.HttpWebRequest
             Dim response As System.Net.HttpWebResponse = Nothing
-            Dim url As String = "http://203.0.113.10/send.php?usr=YOUR_SMS_USER&pwd=YOUR_SMS_PASSWORD&ph=" & MobileNo & "&sndr=YOUR_SENDER_ID&text=" & MsgDetail
+            Dim url As String = "http://203.0.113.10/send.php?usr=YOUR_SMS_USER&pwd=YOUR_SMS_PASSWORD&ph=" & MobileNo & "&sndr=YOUR_SENDER_ID&text=" & Uri.EscapeDataString(MsgDetail)
             request = DirectCast(System.Net.WebRequest.Create(url), System.Net.HttpWebRequest)
             request.Timeout = 500000
             response = DirectCast(request.GetResponse(), System.Net.HttpWebResponse)
+            response.Close()
             If SuccMsg = True Then
                 MsgBox("SMS Send Sucessfully.", MsgBoxStyle.Information)
             End If
@@ -360,11 +362,14 @@ Partial Public Class Comman_class
                 End If
 
                 mailMsg = New System.Net.Mail.MailMessage
+                Try
                 mailMsg.From = New System.Net.Mail.MailAddress(sFrom)
 
                 eachTo = sTo.Split(";")
                 For Each Email As String In eachTo
-                    mailMsg.To.Add(New System.Net.Mail.MailAddress(Email))
+                    If Email.Trim() <> "" Then
+                        mailMsg.To.Add(New System.Net.Mail.MailAddress(Email.Trim()))
+                    End If
                 Next
 
                 mailMsg.Subject = sSubject
@@ -384,7 +389,10 @@ Partial Public Class Comman_class
                 mailMsg.ReplyToList.Add(sFrom)
 
                 mailClient.Send(mailMsg)
+                Finally
                 mailMsg.Dispose()
+                mailClient.Dispose()
+                End Try
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
