@@ -247,10 +247,11 @@ Partial Public Class Comman_class
             ' overwritten.
             ExecuteNonQuery_Conn(vCmd, vQry)
 
-            FREE()
-
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
+        Finally
+            FREE()
         End Try
     End Sub
 
@@ -363,7 +364,7 @@ Partial Public Class Comman_class
 
         If ds.Tables(0).Rows.Count <> 0 Then
             For VSno = 0 To ds.Tables(0).Rows.Count - 1
-                vOpeningBalanceWithFinYear = vOpeningBalanceWithFinYear + dsvalue(ds, VSno, "Debit", 0) + dsvalue(ds, VSno, "Credit", 0)
+                vOpeningBalanceWithFinYear = vOpeningBalanceWithFinYear + dsvalue(ds, VSno, "Debit", 0) - dsvalue(ds, VSno, "Credit", 0)
             Next VSno
         End If
 
