@@ -13,7 +13,7 @@ Partial Public Class Comman_class
 
         For i = 0 To vGRD.Rows.Count - 1
             If Val(vGRD.Item(columnNo_ItemID, i).Value) > 0 Then
-                If vGRD.Item(columnNo_HSNCode, i).Value.ToString.Trim = "" Then
+                If Convert.ToString(vGRD.Item(columnNo_HSNCode, i).Value).Trim = "" Then
                     MsgBox("GST-HSNCode Cannot Blank.", MsgBoxStyle.Critical, "Invalid")
                     cc.grdRowColorAndFontColor(vGRD, i, Color.Red, Color.White)
                     CheckValid_HSN_Category = False
