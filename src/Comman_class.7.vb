@@ -122,16 +122,16 @@ Public Class DataGridViewMaskedEditCell
         pColumn = CType(Me.OwningColumn, DataGridViewMaskedEditColumn)
         Dim maskedEditEditingControl As MaskedEditEditingControl = _
             CType(DataGridView.EditingControl, MaskedEditEditingControl)
+        'this other code sets the mask and prompt char from the column
+        maskedEditEditingControl.ValidatingType = pColumn.ValidatingType
+        maskedEditEditingControl.Mask = pColumn.Mask
+        maskedEditEditingControl.PromptChar = pColumn.PromptChar
         ' Initialize properties of the editing control
         If IsNothing(Me.Value) Then
             maskedEditEditingControl.Text = ""
         Else
             maskedEditEditingControl.Text = Me.Value.ToString
         End If
-        'this other code sets the mask and prompt char from the column
-        maskedEditEditingControl.ValidatingType = pColumn.ValidatingType
-        maskedEditEditingControl.Mask = pColumn.Mask
-        maskedEditEditingControl.PromptChar = pColumn.PromptChar
     End Sub 'InitializeEditingControl
 
     Public Overrides ReadOnly Property EditType() As Type
@@ -304,6 +304,7 @@ Public Class ExportGridToPdf
         Dim rowGrey As Boolean = False
         Dim col1Width As Integer = 0
         For Each row As DataGridViewRow In vGrd.Rows
+            If row.IsNewRow Then Continue For
             For Each cell As DataGridViewCell In row.Cells
                 If cell.Visible = True Then
                     If cell.Size.Width > 25 Then
