@@ -219,7 +219,9 @@ Partial Public Class Comman_class
             For Each ent In slist
                 Cmd.Parameters.AddWithValue(ent.Key.ToString, ent.Value.ToString)
             Next
-            Cmd.ExecuteNonQuery()
+            ds = New DataSet
+            Dim da As New SqlDataAdapter(Cmd)
+            da.Fill(ds)
         Catch ex As Exception
             ' Errors are shown in a message box and not rethrown.
             MsgBox(ex.Message)
@@ -240,6 +242,7 @@ Partial Public Class Comman_class
             Col.SortMode = vSortMode
             Col.HeaderText = vColHadder
             Col.Name = vColName
+            Col.Visible = vVisible
             vgrd.Columns.Add(Col)
         Else
             vgrd.Columns.Add(vColName, vColHadder)
@@ -364,7 +367,7 @@ SaveGridError:
 
         End Try
         ' When a select-all or blank row was added, index 0 is that row.
-        ComboName.SelectedIndex = 0
+        If ComboName.Items.Count > 0 Then ComboName.SelectedIndex = 0
     End Sub
     Public Sub AddFormTab(ByVal frm As System.Windows.Forms.Form)
         If Not IsNothing(frm) Then
