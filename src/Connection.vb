@@ -357,10 +357,10 @@ Module Connection
             End If
             varYear = DateTime.Now.Year
         End If
-        If varDOB > 31 Then
+        If Val(varDOB) > 31 Then
             MsgBox("Wrong Input..", MsgBoxStyle.Critical, "Invalid Date")
             vReturnDate = ""
-        ElseIf varMonth > 12 Then
+        ElseIf Val(varMonth) > 12 Then
             MsgBox("Wrong Input..", MsgBoxStyle.Critical, "Invalid Date")
             vReturnDate = ""
         Else
@@ -444,6 +444,7 @@ Module Connection
     Public Sub ChangeColoumncolour(grd As DataGridView, vCol As Integer, vColor As Color, vForeColour As Color)
         With grd
             .Columns(vCol).DefaultCellStyle.BackColor = vColor
+            .Columns(vCol).DefaultCellStyle.ForeColor = vForeColour
             vColor = If(vColor = Color.Pink, Color.SkyBlue, Color.Pink)
         End With
     End Sub
@@ -606,6 +607,9 @@ L0:
             .Close()
         End With
         If vWhatShouldIDo = vCRType.DONOTHING Then
+            cryRpt.Close()
+            cryRpt.Dispose()
+            FR.Dispose()
             Exit Sub
         End If
         Dim vFileName As String
@@ -644,6 +648,11 @@ L0:
             If IO.Directory.Exists(tempPathForWord) = False Then IO.Directory.CreateDirectory(tempPathForWord)
             cryRpt.ExportToDisk(CrystalDecisions.[Shared].ExportFormatType.WordForWindows, tempPathForWord & "" & vFileName & ".Doc")
             Process.Start(tempPathForWord & "" & vFileName & ".Doc")
+        End If
+        If vWhatShouldIDo <> vCRType.View Then
+            cryRpt.Close()
+            cryRpt.Dispose()
+            FR.Dispose()
         End If
         Exit Sub
 L0:

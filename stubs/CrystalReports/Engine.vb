@@ -64,6 +64,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Return subreport
         End Function
 
+        ''' <summary>Lets go of the report's data and subreports.</summary>
+        Public Sub Close()
+            _dataSource = Nothing
+            _subreports.Clear()
+        End Sub
+
         ''' <summary>Writes the report's rows, then each subreport's, to fileName as tab-separated
         ''' text (UTF-8), whatever the format asked for.</summary>
         Public Sub ExportToDisk(ByVal formatType As ExportFormatType, ByVal fileName As String)
