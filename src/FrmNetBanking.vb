@@ -58,6 +58,7 @@ Public Class frmNetBanking
         Try
             WebBrowser1.Navigate(txtSite.Text)
             While WebBrowser1.ReadyState = WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             Dim doc As HtmlDocument
             doc = WebBrowser1.Document
