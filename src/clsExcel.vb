@@ -50,40 +50,48 @@ Public Class clsExcel
         End If
 
         missing = System.Reflection.Missing.Value
-        workbook = excel.Workbooks.Add(missing)
+        Dim vExportFileName As String = ""
+        Try
+            workbook = excel.Workbooks.Add(missing)
 
-        '//specify your Excel worksheetname here 
-        worksheet = CType(workbook.Sheets("sheet1"), Microsoft.Office.Interop.Excel.Worksheet)
+            '//specify your Excel worksheetname here 
+            worksheet = CType(workbook.Sheets("sheet1"), Microsoft.Office.Interop.Excel.Worksheet)
 
-        workbook.Worksheets(1).Range("A1").Select()
-
-
-        ' Pastes whatever is on the clipboard, so the caller must copy the data before calling
-        ' this.
-        workbook.Worksheets(1).Paste()
-        worksheet.Columns.EntireColumn.AutoFit()
-        With workbook.Worksheets(1).Range("A1")
-
-            .BorderAround(Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous, Microsoft.Office.Interop.Excel.XlBorderWeight.xlMedium, Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic, Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic)
-        End With
+            workbook.Worksheets(1).Range("A1").Select()
 
 
-        range = worksheet.Range("A7", missing)
-        range.EntireRow.Font.Bold = True
+            ' Pastes whatever is on the clipboard, so the caller must copy the data before calling
+            ' this.
+            workbook.Worksheets(1).Paste()
+            worksheet.Columns.EntireColumn.AutoFit()
+            With workbook.Worksheets(1).Range("A1")
 
-        If System.IO.Directory.Exists(Connection.tempPathForExcel) = False Then
-            System.IO.Directory.CreateDirectory(Connection.tempPathForExcel)
-        End If
-        ' tempPathForExcel is joined with no separator, so it must end with one. The name only
-        ' changes once a minute, so two exports within the same minute get the same file name.
-        Dim vExportFileName As String = Connection.tempPathForExcel + "Elririo" & Format(Now, "ddMMyyyyHHmm") & "File.xls"
-        workbook.SaveAs(vExportFileName, Microsoft.Office.Interop.Excel.XlFileFormat.xlWorkbookNormal, missing, missing, missing, missing, Microsoft.Office.Interop.Excel.XlSaveAsAccessMode.xlExclusive, missing, missing, missing, missing, missing)
-        workbook.Close(True, missing, missing)
-        excel.Quit()
+                .BorderAround(Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous, Microsoft.Office.Interop.Excel.XlBorderWeight.xlMedium, Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic, Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic)
+            End With
 
-        releaseObject(worksheet)
-        releaseObject(workbook)
-        releaseObject(excel)
+
+            range = worksheet.Range("A7", missing)
+            range.EntireRow.Font.Bold = True
+
+            If System.IO.Directory.Exists(Connection.tempPathForExcel) = False Then
+                System.IO.Directory.CreateDirectory(Connection.tempPathForExcel)
+            End If
+            ' tempPathForExcel is joined with no separator, so it must end with one. The name only
+            ' changes once a second, so two exports within the same second get the same file name.
+            vExportFileName = Connection.tempPathForExcel + "Elririo" & Format(Now, "ddMMyyyyHHmmss") & "File.xls"
+            workbook.SaveAs(vExportFileName, Microsoft.Office.Interop.Excel.XlFileFormat.xlWorkbookNormal, missing, missing, missing, missing, Microsoft.Office.Interop.Excel.XlSaveAsAccessMode.xlExclusive, missing, missing, missing, missing, missing)
+            workbook.Close(True, missing, missing)
+        Catch
+            If workbook IsNot Nothing Then workbook.Close(False, missing, missing)
+            Throw
+        Finally
+            excel.Quit()
+
+            releaseObject(range)
+            releaseObject(worksheet)
+            releaseObject(workbook)
+            releaseObject(excel)
+        End Try
         ' Opens the saved file with the default .xls handler after this code has released its
         ' Excel objects.
         Process.Start(vExportFileName)
