@@ -34,10 +34,12 @@ Public Class clsWiaScanner
                         tempName = Path.Combine(Connection.SERVER_FOLDER_ADDRESS, Connection.GetTempName("Temp") & ".Jpeg")
                         Img = DirectCast(Scanner.Items(1).Transfer(format), WIA.ImageFile)
                         bt = DirectCast(Img.FileData.BinaryData, Byte())
-                        Dim img1 As New MemoryStream(bt)
-                        Dim Image = System.Drawing.Image.FromStream(img1)
-                        Image.Save(tempName)
-                        ImgList.Images.Add(tempName, DirectCast(Image, Bitmap))
+                        Using img1 As New MemoryStream(bt)
+                            Using Image = System.Drawing.Image.FromStream(img1)
+                                Image.Save(tempName, System.Drawing.Imaging.ImageFormat.Jpeg)
+                                ImgList.Images.Add(tempName, New Bitmap(Image))
+                            End Using
+                        End Using
 
                     Next
                     Scanner = Nothing
