@@ -46,6 +46,10 @@ Public Class frmAccountantMaster
     Private Sub Clear_Fields()
         txtID.Clear()
         txtName.Clear()
+        txtLocalAddress.Clear()
+        txtCity.Clear()
+        txtEmailID.Clear()
+        txtPhoneNo.Clear()
     End Sub
 
     Private Sub cmdDelete_Click(sender As Object, e As EventArgs) Handles cmdDelete.Click
@@ -270,7 +274,7 @@ Public Class frmAccountantMaster
 
     End Sub
     Private Sub grd_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grd.CellDoubleClick
-        If grd.RowCount > 0 Then
+        If grd.RowCount > 0 AndAlso e.RowIndex >= 0 Then
             ' Column 4 is the hidden ID column, which ShowData fills from SNo.
             txtID.Text = Val(grd.Item(4, e.RowIndex).Value)
             EditVoucher(Val(txtID.Text))
