@@ -113,9 +113,8 @@ Public Class frmAdvanceTaxEntry
             cmd.Parameters.AddWithValue("@Q1Perc", Val(txtQ1Perc.Text))
             cmd.Parameters.AddWithValue("@Q1Amount", Val(txtQ1Amount.Text))
             cmd.Parameters.AddWithValue("@Q1Deposite", Val(txtQ1Deposite.Text))
-            ' Val keeps only the leading numeric part of the BSR code, so leading zeros and any
-            ' letters after digits are dropped.
-            cmd.Parameters.AddWithValue("@Q1BSRCode", Val(txtQ1BSRCode.Text))
+            ' The BSR code is passed as typed, so leading zeros and any letters are kept.
+            cmd.Parameters.AddWithValue("@Q1BSRCode", txtQ1BSRCode.Text)
             ' CDate throws on an unfilled date mask. That ends in the Catch, which rolls the
             ' transaction back and shows the message.
             cmd.Parameters.AddWithValue("@Q1Date", CDate(txtQ1Date.Text))
@@ -123,19 +122,19 @@ Public Class frmAdvanceTaxEntry
             cmd.Parameters.AddWithValue("@Q2Perc", Val(txtQ2Perc.Text))
             cmd.Parameters.AddWithValue("@Q2Amount", Val(txtQ2Amount.Text))
             cmd.Parameters.AddWithValue("@Q2Deposite", Val(txtQ2Deposite.Text))
-            cmd.Parameters.AddWithValue("@Q2BSRCode", Val(txtQ2BSRCode.Text))
+            cmd.Parameters.AddWithValue("@Q2BSRCode", txtQ2BSRCode.Text)
             cmd.Parameters.AddWithValue("@Q2Date", CDate(txtQ2Date.Text))
 
             cmd.Parameters.AddWithValue("@Q3Perc", Val(txtQ3Perc.Text))
             cmd.Parameters.AddWithValue("@Q3Amount", Val(txtQ3Amount.Text))
             cmd.Parameters.AddWithValue("@Q3Deposite", Val(txtQ3Deposite.Text))
-            cmd.Parameters.AddWithValue("@Q3BSRCode", Val(txtQ3BSRCode.Text))
+            cmd.Parameters.AddWithValue("@Q3BSRCode", txtQ3BSRCode.Text)
             cmd.Parameters.AddWithValue("@Q3Date", CDate(txtQ3Date.Text))
 
             cmd.Parameters.AddWithValue("@Q4Perc", Val(txtQ4Perc.Text))
             cmd.Parameters.AddWithValue("@Q4Amount", Val(txtQ4Amount.Text))
             cmd.Parameters.AddWithValue("@Q4Deposite", Val(txtQ4Deposite.Text))
-            cmd.Parameters.AddWithValue("@Q4BSRCode", Val(txtQ4BSRCode.Text))
+            cmd.Parameters.AddWithValue("@Q4BSRCode", txtQ4BSRCode.Text)
             cmd.Parameters.AddWithValue("@Q4Date", CDate(txtQ4Date.Text))
 
             cmd.Parameters.AddWithValue("@Pending", Val(txtPending.Text))
@@ -302,10 +301,10 @@ Public Class frmAdvanceTaxEntry
     Private Sub Calculate()
         ' Margins are percentages of sale. Gross profit 20000 on sale 100000 gives 20.00. The
         ' "#.00" format has no leading zero, so 0.5 shows as .50.
-        txtPGPPerc.Text = Format(Val(txtPGrossProfit.Text) / Val(txtPSale.Text) * 100, "#.00")
-        txtCGPPerc.Text = Format(Val(txtCGrossProfit.Text) / Val(txtCSale.Text) * 100, "#.00")
-        txtPNPPerc.Text = Format(Val(txtPNetProfit.Text) / Val(txtPSale.Text) * 100, "#.00")
-        txtCNPPerc.Text = Format(Val(txtCNetProfit.Text) / Val(txtCSale.Text) * 100, "#.00")
+        txtPGPPerc.Text = If(Val(txtPSale.Text) = 0, "", Format(Val(txtPGrossProfit.Text) / Val(txtPSale.Text) * 100, "#.00"))
+        txtCGPPerc.Text = If(Val(txtCSale.Text) = 0, "", Format(Val(txtCGrossProfit.Text) / Val(txtCSale.Text) * 100, "#.00"))
+        txtPNPPerc.Text = If(Val(txtPSale.Text) = 0, "", Format(Val(txtPNetProfit.Text) / Val(txtPSale.Text) * 100, "#.00"))
+        txtCNPPerc.Text = If(Val(txtCSale.Text) = 0, "", Format(Val(txtCNetProfit.Text) / Val(txtCSale.Text) * 100, "#.00"))
 
         txtQ1Amount.Text = Format((Val(txtCAdvanceTax.Text) * Val(txtQ1Perc.Text) / 100), "#.00")
         txtQ2Amount.Text = Format((Val(txtCAdvanceTax.Text) * Val(txtQ2Perc.Text) / 100) - Val(txtQ1Deposite.Text), "#.00")

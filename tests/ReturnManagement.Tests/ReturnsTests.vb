@@ -57,7 +57,7 @@ Public Class ReturnsTests
         Dim f As New frmAdvanceTaxEntry : f.Show()
         f.EditVoucher(vCompanyID)
         f.txtCSale.Text = "500000" : f.txtCGrossProfit.Text = "100000" : f.txtCNetProfit.Text = "50000"
-        f.txtCAdvanceTax.Text = vTax : f.txtQ1Deposite.Text = vQ1Deposit
+        f.txtCAdvanceTax.Text = vTax : f.txtQ1Deposite.Text = vQ1Deposit : f.txtQ1BSRCode.Text = "0510308"
         f.txtQ1Date.Text = "06/06/" & Date.Today.Year : f.txtQ2Date.Text = "09/09/" & Date.Today.Year
         f.txtQ3Date.Text = "12/12/" & Date.Today.Year : f.txtQ4Date.Text = "03/03/" & Date.Today.Year
         Harness.Invoke(f, "cmdSave_Click", Nothing, EventArgs.Empty)
@@ -172,6 +172,7 @@ Public Class ReturnsTests
             Dim g As New frmAdvanceTaxEntry : g.Show()
             g.EditVoucher(c)
             Assert.True(Val(g.txtID.Text) > 0)
+            Assert.Equal("0510308", g.txtQ1BSRCode.Text)
             Assert.Equal({"10000", "1500", "3000", "1500"}, {Val(g.txtCAdvanceTax.Text).ToString, Val(g.txtQ1Deposite.Text).ToString, Val(g.txtQ2Amount.Text).ToString, Val(g.txtQ1Amount.Text).ToString})
 
             Dim t As New Timer With {.Interval = 50}
