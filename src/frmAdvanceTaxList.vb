@@ -260,10 +260,10 @@ Public Class frmAdvanceTaxList
     Private Sub Calculate(ByVal vrow As Integer)
         ' GP% is gross profit over sale times 100, e.g. 25000 / 100000 gives "25.00". The "#.00"
         ' format has no leading zero, so 0.5 shows as ".50" and 0 as ".00".
-        grd.Item(8, vrow).Value = Format(Val(grd.Item(6, vrow).Value) / Val(grd.Item(7, vrow).Value) * 100, "#.00")
-        grd.Item(13, vrow).Value = Format(Val(grd.Item(11, vrow).Value) / Val(grd.Item(12, vrow).Value) * 100, "#.00")
-        grd.Item(10, vrow).Value = Format(Val(grd.Item(9, vrow).Value) / Val(grd.Item(7, vrow).Value) * 100, "#.00")
-        grd.Item(15, vrow).Value = Format(Val(grd.Item(14, vrow).Value) / Val(grd.Item(12, vrow).Value) * 100, "#.00")
+        grd.Item(8, vrow).Value = Format(IIf(Val(grd.Item(7, vrow).Value) = 0, 0, Val(grd.Item(6, vrow).Value) / Val(grd.Item(7, vrow).Value) * 100), "#.00")
+        grd.Item(13, vrow).Value = Format(IIf(Val(grd.Item(12, vrow).Value) = 0, 0, Val(grd.Item(11, vrow).Value) / Val(grd.Item(12, vrow).Value) * 100), "#.00")
+        grd.Item(10, vrow).Value = Format(IIf(Val(grd.Item(7, vrow).Value) = 0, 0, Val(grd.Item(9, vrow).Value) / Val(grd.Item(7, vrow).Value) * 100), "#.00")
+        grd.Item(15, vrow).Value = Format(IIf(Val(grd.Item(12, vrow).Value) = 0, 0, Val(grd.Item(14, vrow).Value) / Val(grd.Item(12, vrow).Value) * 100), "#.00")
         ' Each quarter shows the cumulative share of the year's advance tax less the deposits of
         ' earlier quarters. For a tax of 10000 with deposits of 1000, 2000, 3000 and 2000: Q1
         ' 1500, Q2 3500, Q3 4500, Q4 4000, Pending 2000.
