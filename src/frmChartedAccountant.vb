@@ -34,6 +34,12 @@ Public Class frmChartedAccountant
     Private Sub Clear_Fields()
         txtID.Clear()
         txtName.Clear()
+        txtLocalAddress.Clear()
+        txtCity.Clear()
+        txtEmailID.Clear()
+        txtPhoneNo.Clear()
+        txtMemberShipNo.Clear()
+        txtFRN.Clear()
     End Sub
 
     Private Sub cmdDelete_Click(sender As Object, e As EventArgs) Handles cmdDelete.Click
