@@ -68,7 +68,7 @@ Public Class frmCompanyMaster
         Dim i As Integer
         Dim LoadedChargingPriceID As Integer = 0
         sql = " Select rtm.sno ReturnID, RTM.ReturnName, RTM.DueDate rDueDate, RTM.ReturnType RType, RTM.Fees, " & _
-        "   isnull(crd.Remarks,0) Remarks,  " & _
+        "   isnull(crd.Remarks,'') Remarks,  " & _
         " isnull(crd.SNo,0) DetailID, " & _
         " isnull(crd.Amount,0) Amount, " & _
         "isnull(crd.DueDate,'') Duedate, " & _
@@ -125,6 +125,9 @@ Public Class frmCompanyMaster
         txtAadharCard.Clear()
         txtPanNo.Clear()
         txtTanNo.Clear()
+        txtCity.Clear()
+        txtState.Clear()
+        txtGSTIN.Clear()
         LovGroup.GAL_Tag = ""
         LovGroup.GAL_Text = ""
         Lov_Accountant1.GAL_Tag = ""
@@ -143,6 +146,9 @@ Public Class frmCompanyMaster
         txtBankAccountType.Clear()
         txtBankUserID.Clear()
         txtBankPassword.Clear()
+        dtpDOB.Value = Date.Today
+        rdoMale.Checked = False
+        rdoFeMale.Checked = False
         chkDeActivate.Checked = False
         fill_FeeSetupGrid(0, False)
     End Sub
@@ -281,7 +287,7 @@ Public Class frmCompanyMaster
                     cmd.Parameters.AddWithValue("@Sno", Val(grd.Item(10, i).Value))
                     cmd.Parameters.AddWithValue("@CompID", vSno)
                     cmd.Parameters.AddWithValue("@ReturnName", grd.Item(1, i).Value)
-                    cmd.Parameters.AddWithValue("@DueDate", CDate(grd.Item(3, i).Value))
+                    cmd.Parameters.AddWithValue("@DueDate", If(Trim(grd.Item(3, i).Value & "") = "", New Date(1900, 1, 1), CDate(grd.Item(3, i).Value)))
                     cmd.Parameters.AddWithValue("@ReturnType", grd.Item(4, i).Value)
                     cmd.Parameters.AddWithValue("@Amount", grd.Item(5, i).Value)
                     cmd.Parameters.AddWithValue("@ReturnTypeID", grd.Item(6, i).Value)
@@ -300,8 +306,8 @@ Public Class frmCompanyMaster
                 Clear_Fields()
             End If
         Catch ex As Exception
-            Trans.Rollback()
             MsgBox(ex.Message)
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
         End Try
     End Sub
     Private Function isValid() As Boolean
@@ -460,6 +466,7 @@ Public Class frmCompanyMaster
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            isDuplicateItemName = True
         End Try
     End Function
 
@@ -478,7 +485,6 @@ Public Class frmCompanyMaster
             OpenFileDialog1.Filter = "Image Files|*.jpg"
             OpenFileDialog1.Title = "Select JPG format Image file only."
             OpenFileDialog1.InitialDirectory = "c:\"
-            OpenFileDialog1.ShowDialog()
             If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 MysS = New System.IO.FileInfo(OpenFileDialog1.FileName)
                 If MysS.Length > 20500 Then
@@ -548,7 +554,7 @@ Public Class frmCompanyMaster
         If e.ColumnIndex = cols.DueDate And grd(cols.AcknowladgeNo, e.RowIndex).Value = "" Then
             frm = frmDateSelection
             frm.ShowDialog()
-            If SelectedDate <> CDate("11/11/2099") Then grd.Item(cols.DueDate, e.RowIndex).Value = Format(SelectedDate, "dd/MM/yyyy")
+            If SelectedDate <> CDate("11/11/2099") Then grd.Item(cols.DueDate, e.RowIndex).Value = Format(SelectedDate, "dd-MMM-yyyy")
             frm = Nothing
         ElseIf e.ColumnIndex = cols.Delete And grd(cols.AcknowladgeNo, e.RowIndex).Value = "" Then
             comman_cls_obj.ExecuteNonQuery("Delete from CompanyReturnDetails where sno = " & grd.Item(cols.DetailID, e.RowIndex).Value)

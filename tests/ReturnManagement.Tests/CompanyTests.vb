@@ -114,7 +114,8 @@ Public Class CompanyTests
 
             Harness.Invoke(f, "cmdSave_Click", Nothing, EventArgs.Empty)
             Assert.Equal({"Data Saved Sucessfully."}, h.Seen)
-            Assert.Equal("", f.txtPersonName.Text & f.txtBankUserID.Text)
+            Assert.Equal("", f.txtPersonName.Text & f.txtBankUserID.Text & f.txtGSTIN.Text)
+            Assert.False(f.rdoFeMale.Checked)
             Dim ds = Connection.comman_cls_obj.Return_DataSet("SELECT * FROM CompanyMaster WHERE Pan = 'A" & Key & "'")
             Dim r = ds.Tables(0).Rows.Cast(Of DataRow).Single
             Assert.Equal({"Partner", "Asha " & Key, "Asha Mills", "1 Mall Road", "Ram", "Shyam", "98140", "asha@example.com", "123412341234", "LDHA12345B", "03A" & Key & "1Z5",
