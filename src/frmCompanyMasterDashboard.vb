@@ -161,16 +161,23 @@ Public Class frmCompanyMasterDashboard
             ' The always-true "1 = 1" lets each optional filter below be appended with a leading "
             ' and" whatever the order of the checks.
             sql = " Select CM.* , CGM.Name GroupName   from CompanyMaster CM Left outer join CompanyGroupMaster CGM on CM.GroupID  = CGM.SNo  where 1 = 1  "
-            ' Only an ID above zero filters. The double-click handlers pass zero for the other
+            ' An ID above zero filters on that ID, a negative ID filters on companies with none set,
+            ' and zero adds no filter. The double-click handlers pass zero for the other
             ' two, so at most one filter applies.
             If vAccountantID > 0 Then
                 sql = sql & " and CM.AccountantID = " & vAccountantID
+            ElseIf vAccountantID < 0 Then
+                sql = sql & " and iSNULL(CM.AccountantID, 0) = 0"
             End If
             If vCAID > 0 Then
                 sql = sql & " and CM.CAID = " & vCAID
+            ElseIf vCAID < 0 Then
+                sql = sql & " and iSNULL(CM.CAID, 0) = 0"
             End If
             If vAdvocateID > 0 Then
                 sql = sql & " and CM.AdvocateID = " & vAdvocateID
+            ElseIf vAdvocateID < 0 Then
+                sql = sql & " and iSNULL(CM.AdvocateID, 0) = 0"
             End If
 
 
@@ -343,20 +350,23 @@ Public Class frmCompanyMasterDashboard
 
     Private Sub grdAccountant_CellMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles grdAccountant.CellMouseDoubleClick
         If e.RowIndex < 0 Then Exit Sub
-        ' An ID of 0 or less adds no filter in ShowData, so double-clicking such a row lists every
-        ' company, not only those with that ID.
-        ShowData(grdAccountant.Item(grdAcc.ID, e.RowIndex).Value, 0, 0)
+        ' An empty or zero ID marks the 'Not Selected' row; it is passed as -1 so ShowData lists
+        ' the companies that have no accountant set.
+        Dim vID As Integer = Val(grdAccountant.Item(grdAcc.ID, e.RowIndex).Value & "")
+        ShowData(If(vID = 0, -1, vID), 0, 0)
     End Sub
 
     Private Sub grdAdvocate_CellMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles grdAdvocates.CellMouseDoubleClick
         If e.RowIndex < 0 Then Exit Sub
         ' The advocate ID goes in the third position to match ShowData's parameter order.
-        ShowData(0, 0, grdAdvocates.Item(grdAdvocate.ID, e.RowIndex).Value)
+        Dim vID As Integer = Val(grdAdvocates.Item(grdAdvocate.ID, e.RowIndex).Value & "")
+        ShowData(0, 0, If(vID = 0, -1, vID))
     End Sub
 
     Private Sub grdCA_CellMouseDoubleClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles grdCA.CellMouseDoubleClick
         If e.RowIndex < 0 Then Exit Sub
         ' The CA ID goes in the second position to match ShowData's parameter order.
-        ShowData(0, grdCA.Item(grdEnumCA.ID, e.RowIndex).Value, 0)
+        Dim vID As Integer = Val(grdCA.Item(grdEnumCA.ID, e.RowIndex).Value & "")
+        ShowData(0, If(vID = 0, -1, vID), 0)
     End Sub
 End Class
