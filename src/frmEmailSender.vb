@@ -28,47 +28,49 @@ Public Class frmEmailSender
         grd.Item(0, 0).Value = ATTCHMENT_FILE_NAME
     End Sub
     Sub SendMessage(ByVal vMailServer As String, ByVal subject As String, ByVal Description As String, ByVal fromAddress As String, ByVal toAddress As String, ByVal ccAddress As String)
-        Dim message As New Net.Mail.MailMessage
-        message.From = New Net.Mail.MailAddress(fromAddress)
-        ' Each ";"-separated part must be a valid address; an empty part, as from a trailing ";",
-        ' makes Add throw.
-        For Each recipient As String In toAddress.Split(";"c)
-            message.To.Add(recipient)
-        Next
-        message.Subject = subject
-        message.Body = Description
-        Dim A As Net.Mail.Attachment
-        For Row As Integer = 0 To grd.Rows.Count - 1
-            ' Trim turns a Nothing cell into "", so blank rows add no attachment.
-            If Trim(grd.Item(0, Row).Value) <> "" Then
-                A = New Net.Mail.Attachment(Trim(grd.Item(0, Row).Value))
-                message.Attachments.Add(A)
-            End If
-        Next
-        ' The sender always gets a copy.
-        message.CC.Add(fromAddress)
-        Dim smtp As New Net.Mail.SmtpClient
-        ' The from address doubles as the SMTP user name.
-        smtp.Credentials = New System.Net.NetworkCredential(fromAddress, CURRENT_USER_EPASSWORD)
-        If vMailServer = "GMAIL" Then
-            smtp.Host = "smtp.gmail.com"
-            smtp.Port = 587
-            smtp.EnableSsl = True
-        ElseIf vMailServer = "YAHOO" Then
-            smtp.Host = "Smtp.mail.yahoo.com"
-            smtp.EnableSsl = True
-            smtp.Port = 587
-        ElseIf vMailServer = "REDIFF" Then
-            ' Port and SSL stay at the SmtpClient defaults, port 25 without SSL.
-            smtp.Host = "smtp.rediffmailpro.com"
-        Else
-            ' Any other server name builds the host from the user's stored server, e.g. "abc"
-            ' gives "mail.abc.com", over plain port 25.
-            smtp.Host = "mail." & CURRENT_USER_MAILSERVER & ".com"
-            smtp.Port = 25
-            smtp.EnableSsl = False
-        End If
-        smtp.Send(message)
+        Using message As New Net.Mail.MailMessage
+            message.From = New Net.Mail.MailAddress(fromAddress)
+            ' Each ";"-separated part must be a valid address; an empty part, as from a trailing ";",
+            ' makes Add throw.
+            For Each recipient As String In toAddress.Split(";"c)
+                message.To.Add(recipient)
+            Next
+            message.Subject = subject
+            message.Body = Description
+            Dim A As Net.Mail.Attachment
+            For Row As Integer = 0 To grd.Rows.Count - 1
+                ' Trim turns a Nothing cell into "", so blank rows add no attachment.
+                If Trim(grd.Item(0, Row).Value) <> "" Then
+                    A = New Net.Mail.Attachment(Trim(grd.Item(0, Row).Value))
+                    message.Attachments.Add(A)
+                End If
+            Next
+            ' The sender always gets a copy.
+            message.CC.Add(fromAddress)
+            Using smtp As New Net.Mail.SmtpClient
+                ' The from address doubles as the SMTP user name.
+                smtp.Credentials = New System.Net.NetworkCredential(fromAddress, CURRENT_USER_EPASSWORD)
+                If vMailServer = "GMAIL" Then
+                    smtp.Host = "smtp.gmail.com"
+                    smtp.Port = 587
+                    smtp.EnableSsl = True
+                ElseIf vMailServer = "YAHOO" Then
+                    smtp.Host = "Smtp.mail.yahoo.com"
+                    smtp.EnableSsl = True
+                    smtp.Port = 587
+                ElseIf vMailServer = "REDIFF" Then
+                    ' Port and SSL stay at the SmtpClient defaults, port 25 without SSL.
+                    smtp.Host = "smtp.rediffmailpro.com"
+                Else
+                    ' Any other server name builds the host from the user's stored server, e.g. "abc"
+                    ' gives "mail.abc.com", over plain port 25.
+                    smtp.Host = "mail." & CURRENT_USER_MAILSERVER & ".com"
+                    smtp.Port = 25
+                    smtp.EnableSsl = False
+                End If
+                smtp.Send(message)
+            End Using
+        End Using
         MsgBox("Email successfully send", MsgBoxStyle.Information, "Mail Send")
     End Sub
     Private Function FileExists(ByVal FileFullPath As String) As Boolean
@@ -82,7 +84,6 @@ Public Class frmEmailSender
             With frmListofValues
                 .AddListOfValuesForm("Accounts", "", "Email", "", "Email", True, False)
                 .txtSearch.Clear()
-                .txtSearch.Text = e.KeyCode.ToString
                 .ShowDialog()
                 .Close()
                 If txtTo.Text = "" Then
