@@ -6,6 +6,7 @@ Public Class frmLOV_Accountant
     Dim AccountantName As String
     Dim KeyStrock As String
     Dim UserID As Integer
+    Dim SaveSucceeded As Boolean
     ''' <summary>
     ''' This defaults to SINGLES, the first enum value, unless the caller sets it.
     ''' </summary>
@@ -59,10 +60,10 @@ Public Class frmLOV_Accountant
             txtAgent.Focus()
         End If
         If LovSelectionType = enmLovType.SINGLES Then
-            Me.Text = Me.Text & " - SINGLE"
+            If Not Me.Text.EndsWith(" - SINGLE") Then Me.Text = Me.Text & " - SINGLE"
             lblSelectionType.Text = "Press ENTER for Select"
         Else
-            Me.Text = Me.Text & " - MULTIPLE"
+            If Not Me.Text.EndsWith(" - MULTIPLE") Then Me.Text = Me.Text & " - MULTIPLE"
             lblSelectionType.Text = "Press 'Y' for Select"
         End If
 
@@ -170,6 +171,7 @@ Public Class frmLOV_Accountant
     ''' </summary>
     Private Sub GetResult()
         Dim I As Integer
+        If grd.CurrentRow Is Nothing AndAlso (LovSelectionType = enmLovType.SINGLES OrElse grdDetail.Rows.Count = 0) Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             propAccountantName = grd.Item(1, grd.CurrentRow.Index).Value
             propID = grd.Item(2, grd.CurrentRow.Index).Value
@@ -245,7 +247,15 @@ Public Class frmLOV_Accountant
 
                 ' The list is reloaded after the insert and before GetResult reads from the grid.
                 SaveData()
+                If Not SaveSucceeded Then Exit Sub
                 SearchValues()
+                Dim I As Integer
+                For I = 0 To grd.Rows.Count - 1
+                    If CStr(grd.Item(grdEnum.AccountantName, I).Value) = Trim(txtAgent.Text) Then
+                        grd.CurrentCell = grd.Item(grdEnum.AccountantName, I)
+                        Exit For
+                    End If
+                Next
                 GetResult()
             End If
 
@@ -254,6 +264,7 @@ Public Class frmLOV_Accountant
     Private Sub SaveData()
         Dim _Tran As SqlTransaction = Nothing
         Dim comm As New SqlCommand
+        SaveSucceeded = False
 
         Try
             ' The connection is opened only when closed, so an already open shared connection is
@@ -267,12 +278,13 @@ Public Class frmLOV_Accountant
             sql = " Insert Into AccountantMaster (Name) Values ('" & Replace(Trim(txtAgent.Text), "'", "''") & "')"
             comman_cls_obj.ExecuteNonQuery_Conn(comm, sql)
             _Tran.Commit()
+            SaveSucceeded = True
             MsgBox("Data Saved Sucessfully.", MsgBoxStyle.Information)
         Catch ex As Exception
-            _Tran.Rollback()
+            If _Tran IsNot Nothing Then _Tran.Rollback()
             MsgBox(ex.Message)
         Finally
-            _Tran.Dispose()
+            If _Tran IsNot Nothing Then _Tran.Dispose()
             comm.Dispose()
         End Try
     End Sub
