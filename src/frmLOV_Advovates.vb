@@ -7,6 +7,7 @@ Public Class frmLOV_Advovates
     Dim ID, AdvocateName As String
 
     Dim KeyStrock As String
+    Dim SavedOK As Boolean
     Dim UserID As Integer
 
     Public WriteOnly Property propKeyStrock() As String
@@ -62,10 +63,10 @@ Public Class frmLOV_Advovates
         End If
 
         If LovSelectionType = enmLovType.SINGLES Then
-            Me.Text = Me.Text & " - SINGLE"
+            If Not Me.Text.EndsWith(" - SINGLE") Then Me.Text = Me.Text & " - SINGLE"
             lblSelectionType.Text = "Press ENTER for Select"
         Else
-            Me.Text = Me.Text & " - MULTIPLE"
+            If Not Me.Text.EndsWith(" - MULTIPLE") Then Me.Text = Me.Text & " - MULTIPLE"
             lblSelectionType.Text = "Press 'Y' for Select"
         End If
     End Sub
@@ -154,6 +155,7 @@ Public Class frmLOV_Advovates
     End Sub
 
     Private Sub GetResult()
+        If grd.CurrentRow Is Nothing AndAlso (LovSelectionType = enmLovType.SINGLES OrElse grdDetail.Rows.Count = 0) Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             propAdvocateName = grd.Item(1, grd.CurrentRow.Index).Value
             propID = grd.Item(2, grd.CurrentRow.Index).Value
@@ -211,6 +213,7 @@ Public Class frmLOV_Advovates
                     Exit Sub
                 Else
                     SaveData()
+                    If Not SavedOK Then Exit Sub
                     SearchValues()
                     GetResult()
                 End If
@@ -220,6 +223,7 @@ Public Class frmLOV_Advovates
 
     Private Sub SaveData()
         Dim trans As SqlTransaction = Nothing
+        SavedOK = False
         Dim cmd As New SqlCommand
         Try
             If conn.State = ConnectionState.Closed Then conn.Open()
@@ -232,12 +236,13 @@ Public Class frmLOV_Advovates
 
             comman_cls_obj.ExecuteNonQuery_Conn(cmd, sql)
             trans.Commit()
+            SavedOK = True
             MsgBox("Data Saved Sucessfully.", vbInformation)
         Catch ex As Exception
-            trans.Rollback()
+            If trans IsNot Nothing Then trans.Rollback()
             MsgBox(ex.Message)
         Finally
-            trans.Dispose()
+            If trans IsNot Nothing Then trans.Dispose()
             cmd.Dispose()
         End Try
     End Sub
