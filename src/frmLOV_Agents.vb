@@ -90,10 +90,10 @@ Public Class frmLOV_Agents
         End If
 
         If LovSelectionType = enmLovType.SINGLES Then
-            Me.Text = Me.Text & " - SINGLE"
+            If Not Me.Text.EndsWith(" - SINGLE") Then Me.Text = Me.Text & " - SINGLE"
             Me.lblSelectionType.Text = "Press ENTER for Select"
         Else
-            Me.Text = Me.Text & " - MULTIPLE"
+            If Not Me.Text.EndsWith(" - MULTIPLE") Then Me.Text = Me.Text & " - MULTIPLE"
             Me.lblSelectionType.Text = "Press 'Y' for Select"
         End If
     End Sub
@@ -199,6 +199,7 @@ Public Class frmLOV_Agents
     End Sub
 
     Private Sub GetResult()
+        If grd.CurrentRow Is Nothing AndAlso (LovSelectionType = enmLovType.SINGLES OrElse grdDetail.Rows.Count = 0) Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             propAgent = grd.Item(grdEnum.Agent, grd.CurrentRow.Index).Value
             propID = grd.Item(grdEnum.ID, grd.CurrentRow.Index).Value
@@ -243,6 +244,7 @@ Public Class frmLOV_Agents
 
     Private Sub GetDataInFinalGrid()
         Dim r As Integer
+        If grd.CurrentRow Is Nothing Then Exit Sub
         For r = 0 To grdDetail.Rows.Count - 1
             If Val(grdDetail.Item(grdEnum.ID, r).Value) = Val(grd.Item(grdEnum.ID, grd.CurrentRow.Index).Value) Then Exit Sub
         Next
@@ -270,7 +272,14 @@ Public Class frmLOV_Agents
                     Call SaveData()
 
                     Call SearchValues()
-                    Call GetResult()
+                    Dim r As Integer
+                    For r = 0 To grd.Rows.Count - 1
+                        If Convert.ToString(grd.Item(grdEnum.Agent, r).Value) = Trim(txtAgent.Text) Then
+                            grd.CurrentCell = grd.Item(grdEnum.Agent, r)
+                            Call GetResult()
+                            Exit For
+                        End If
+                    Next
 
                 End If
 
@@ -303,10 +312,10 @@ Public Class frmLOV_Agents
 
             MsgBox("Data Saved Sucessfully.", MsgBoxStyle.Information)
         Catch ex As Exception
-            tran.Rollback()
+            If tran IsNot Nothing Then tran.Rollback()
             MsgBox(ex.Message)
         Finally
-            tran.Dispose()
+            If tran IsNot Nothing Then tran.Dispose()
             cmd.Dispose()
         End Try
     End Sub
