@@ -79,6 +79,7 @@ Public Class frmLOV_Assesse
             txtAgent.Focus()
         End If
 
+        Me.Text = Me.Text.Replace(" - SINGLE", "").Replace(" - MULTIPLE", "")
         If LovSelectionType = enmLovType.SINGLES Then
             Me.Text = Me.Text & " - SINGLE"
             lblSelectionType.Text = "Press ENTER for Select"
@@ -175,6 +176,7 @@ Public Class frmLOV_Assesse
         End If
     End Sub
     Private Sub GetResult()
+        If grd.CurrentRow Is Nothing AndAlso (LovSelectionType = enmLovType.SINGLES OrElse grdDetail.Rows.Count = 0) Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             propAssesseName = grd(grdEnum.AssesseName, grd.CurrentRow.Index).Value
             propID = grd(grdEnum.ID, grd.CurrentRow.Index).Value
@@ -218,6 +220,7 @@ Public Class frmLOV_Assesse
         End If
     End Sub
     Private Sub GetDataInFinalGrid()
+        If grd.CurrentRow Is Nothing Then Exit Sub
         For i As Int32 = 0 To grdDetail.Rows.Count - 1
             If Val(grdDetail(grdEnum.ID, i).Value) = Val(grd(grdEnum.ID, grd.CurrentRow.Index).Value) Then
                 Exit Sub
