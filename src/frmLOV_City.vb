@@ -23,6 +23,7 @@ Public Class frmLOV_City
     Dim ID As String
     Dim City As String
     Dim KeyStrock As String
+    Dim BaseTitle As String
 
     ''' <summary>
     ''' The key the user typed on the calling screen; Activated puts it in the city box so typing
@@ -65,15 +66,18 @@ Public Class frmLOV_City
     ''' it.
     ''' </summary>
     Private Sub frmLOV_City_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        txtCity.Text = KeyStrock
-        txtCity.SelectionStart = txtCity.TextLength
+        If KeyStrock IsNot Nothing Then
+            txtCity.Text = KeyStrock
+            txtCity.SelectionStart = txtCity.TextLength
+            KeyStrock = Nothing
+        End If
         txtCity.Focus()
         ' The label names the key that selects in each mode, matching grd_KeyDown.
         If LovSelectionType = enmLovType.SINGLES Then
-            Me.Text = Me.Text & " - SINGLE"
+            Me.Text = BaseTitle & " - SINGLE"
             lblSelectionType.Text = "Press ENTER for Select"
         Else
-            Me.Text = Me.Text & " - MULTIPLE"
+            Me.Text = BaseTitle & " - MULTIPLE"
             lblSelectionType.Text = "Press 'Y' for Select"
         End If
 
@@ -109,6 +113,7 @@ Public Class frmLOV_City
         comman_cls_obj.AddGridCol(grdDetail, grdEnumCity.ID.ToString, "ID", 50, True, DataGridViewColumnSortMode.Automatic, False, False, DataGridViewContentAlignment.BottomLeft, Nothing)
 
         grd.AutoGenerateColumns = False
+        BaseTitle = Me.Text
         ' Saved settings are read only after both grids have their columns.
         comman_cls_obj.GetGridSettings(Me, grd)
         comman_cls_obj.GetGridSettings(Me, grdDetail)
@@ -246,6 +251,7 @@ Public Class frmLOV_City
     Private Sub GetResult()
 
         If LovSelectionType = enmLovType.SINGLES Then
+            If grd.CurrentRow Is Nothing Then Exit Sub
             ' Column 1 is grdEnumCity.City.
             propCity = grd(1, grd.CurrentRow.Index).Value
             propID = grd(grdEnumCity.ID, grd.CurrentRow.Index).Value
@@ -259,6 +265,7 @@ Public Class frmLOV_City
                     propCity = propCity & "'" & grdDetail(grdEnumCity.City, Counter).Value & "',"
                 Next
             Else
+                If grd.CurrentRow Is Nothing Then Exit Sub
                 propID = propID & "'" & grd(grdEnumCity.ID, grd.CurrentRow.Index).Value & "',"
                 propCity = propCity & "'" & grd(grdEnumCity.City, grd.CurrentRow.Index).Value & "',"
             End If
@@ -274,7 +281,7 @@ Public Class frmLOV_City
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
-        If MsgBox("Do you want to exit entry", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, "Warring") = MsgBoxResult.Yes Then
+        If MsgBox("Do you want to exit entry", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Warring") = MsgBoxResult.Yes Then
             Me.Close()
         End If
     End Sub
@@ -283,6 +290,7 @@ Public Class frmLOV_City
     ''' A double-click returns at once in SINGLES mode, but only gathers in MULTIPLE mode.
     ''' </summary>
     Private Sub grd_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grd.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             Call GetResult()
         Else
@@ -291,6 +299,7 @@ Public Class frmLOV_City
     End Sub
 
     Private Sub GetDataInFinalGrid()
+        If grd.CurrentRow Is Nothing Then Exit Sub
         For Counter As Integer = 0 To grdDetail.Rows.Count - 1
             ' IDs are compared with Val, so a city already gathered is not added twice.
             If Val(grdDetail(grdEnumCity.ID, Counter).Value) = Val(grd(grdEnumCity.ID, grd.CurrentRow.Index).Value) Then
