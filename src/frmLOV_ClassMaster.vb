@@ -88,10 +88,10 @@ Public Class frmLOV_ClassMaster
             txtName.Focus()
         End If
         If Me.LovSelectionType = enmLovType.SINGLES Then
-            Me.Text &= " - SINGLE"
+            If Not Me.Text.EndsWith(" - SINGLE") Then Me.Text &= " - SINGLE"
             Me.lblSelectionType.Text = "Press ENTER for Select"
         Else
-            Me.Text &= " - MULTIPLE"
+            If Not Me.Text.EndsWith(" - MULTIPLE") Then Me.Text &= " - MULTIPLE"
             Me.lblSelectionType.Text = "Press 'Y' for Select"
         End If
     End Sub
@@ -196,6 +196,7 @@ Public Class frmLOV_ClassMaster
     Private Sub GetResult()
         Dim i As Integer
         If LovSelectionType = enmLovType.SINGLES Then
+            If grd.CurrentRow Is Nothing Then Exit Sub
             Me.propClassName = grd.Item(grdEnum.ClassName, grd.CurrentRow.Index).Value
             Me.propID = grd.Item(grdEnum.ID, grd.CurrentRow.Index).Value
         Else
@@ -207,6 +208,7 @@ Public Class frmLOV_ClassMaster
                 Next
             Else
 
+                If Me.grd.CurrentRow Is Nothing Then Exit Sub
                 Me.propID = "'" & Me.grd.Item(grdEnum.ID, Me.grd.CurrentRow.Index).Value & "',"
                 Me.propClassName = "'" & Me.grd.Item(grdEnum.ClassName, Me.grd.CurrentRow.Index).Value & "',"
 
@@ -240,6 +242,7 @@ Public Class frmLOV_ClassMaster
 
     Private Sub GetDataInFinalGrid()
         Dim i As Integer
+        If grd.CurrentRow Is Nothing Then Exit Sub
         For i = 0 To grdDetail.Rows.Count - 1
             If Val(grdDetail.Item(grdEnum.ID, i).Value) = Val(grd.Item(grdEnum.ID, grd.CurrentRow.Index).Value) Then Exit Sub
         Next i
@@ -257,9 +260,9 @@ Public Class frmLOV_ClassMaster
     Private Sub cmdAddNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAddNew.Click
 
         If txtName.Text <> "" Then
-            If MsgBox("Do you want to Save New Agent Name ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Information, "Save") = MsgBoxResult.Yes Then
+            If MsgBox("Do you want to Save New Class Name ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Information, "Save") = MsgBoxResult.Yes Then
                 With comman_cls_obj
-                    If .isDuplicate("AgentMaster", "AgentName", Trim(txtName.Text), "AgentID", 0, "", "Entered Agent Name is already in system.") = True Then
+                    If .isDuplicate("ClassMaster", "ClassName", Trim(txtName.Text), "ClassID", 0, "", "Entered Class Name is already in system.") = True Then
                         Call SearchValues()
                         Exit Sub
                     End If
@@ -285,7 +288,7 @@ Public Class frmLOV_ClassMaster
             cmd.Transaction = tr
             cmd.Connection = conn
 
-            sql = " Insert Into AgentMaster (AgentName,AgentCommission) Values ('" & Replace(Trim(txtName.Text), "'", "''") & "',0)"
+            sql = " Insert Into ClassMaster (ClassName) Values ('" & Replace(Trim(txtName.Text), "'", "''") & "')"
 
             comman_cls_obj.ExecuteNonQuery_Conn(cmd, sql)
 
@@ -294,10 +297,10 @@ Public Class frmLOV_ClassMaster
             MsgBox("Data Saved Sucessfully.", MsgBoxStyle.Information)
 
         Catch ex As Exception
-            tr.Rollback()
+            If tr IsNot Nothing Then tr.Rollback()
             MsgBox(ex.Message)
         Finally
-            tr.Dispose()
+            If tr IsNot Nothing Then tr.Dispose()
             cmd.Dispose()
         End Try
     End Sub
