@@ -188,6 +188,7 @@ Public Class frmLOV_Course
     End Sub
 
     Private Sub GetResult()
+        If grd.CurrentRow Is Nothing AndAlso (LovSelectionType = enmLovType.SINGLES OrElse grdDetail.Rows.Count = 0) Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             ' Needs a current row; SINGLE mode returns the unquoted name and ID.
             propCourse = grd.Item(grdEnum.CourseNAme, grd.CurrentRow.Index).Value
