@@ -191,11 +191,13 @@ Public Class frmLOV_DB_Fields
 
     Private Sub GetResult()
         If LovSelectionType = enmLovType.SINGLES Then
+            If grd.CurrentRow Is Nothing Then Exit Sub
             propFieldName = CStr(grd.Item(1, grd.CurrentRow.Index).Value)
         Else
             Dim j As Integer
+            If grdDetail.Rows.Count > 0 Then Me.propFieldName = ""
             For j = 0 To grdDetail.Rows.Count - 1
-                ' Appends to whatever propFieldName already holds. Rows A and B give "'A','B',".
+                ' Builds the list afresh from grdDetail. Rows A and B give "'A','B',".
                 Me.propFieldName = CStr(Me.propFieldName & "'" & grdDetail.Item(1, j).Value & "',")
             Next
             If Me.propFieldName <> "" Then
