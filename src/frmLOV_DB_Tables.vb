@@ -142,6 +142,7 @@ Public Class frmLOV_DB_Tables
     Private Sub GetResult()
         If LovSelectionType = enmLovType.SINGLES Then
             ' Column 1 holds the table name.
+            If grd.CurrentRow Is Nothing Then Exit Sub
             propTableName = grd.Item(1, grd.CurrentRow.Index).Value
         Else
             For I As Integer = 0 To grdDetail.Rows.Count - 1
