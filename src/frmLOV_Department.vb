@@ -167,6 +167,8 @@ Public Class frmLOV_Department
     Private Sub GetDataInFinalGrid()
         Dim i As Integer
 
+        If grd.CurrentRow Is Nothing Then Exit Sub
+
         With grdDetail
             For i = 0 To .Rows.Count - 1
                 ' Rows are matched by DeptID through Val, so a department that is already
@@ -228,21 +230,24 @@ Public Class frmLOV_Department
         Dim i As Integer
 
         If LovSelectionType = enmLovType.SINGLES Then
+            If grd.CurrentRow Is Nothing Then Exit Sub
             Me.propDeptName = grd.Item(grdEnum.DeptName, grd.CurrentRow.Index).Value
             Me.propDeptID = grd.Item(grdEnum.DeptID, grd.CurrentRow.Index).Value
         Else
             With grdDetail
+                Me.propDeptName = ""
+                Me.propDeptID = ""
                 For i = 0 To .Rows.Count - 1
                     ' Each value is wrapped in single quotes and followed by a comma, and is
-                    ' appended to whatever the property already holds. For example, IDs 3 and 7
+                    ' appended to the list, which starts empty. For example, IDs 3 and 7
                     ' give '3','7', before the trim below.
                     Me.propDeptName = Me.propDeptName & "'" & .Item(grdEnum.DeptName, i).Value & "',"
                     Me.propDeptID = Me.propDeptID & "'" & .Item(grdEnum.DeptID, i).Value & "',"
                 Next
 
                 ' This drops the trailing comma, so "'Sales','Stores'," becomes
-                ' "'Sales','Stores'". An empty grdDetail adds nothing, and the property keeps its
-                ' earlier value.
+                ' "'Sales','Stores'". An empty grdDetail adds nothing, and the property stays
+                ' empty.
                 If Me.propDeptName <> "" Then Me.propDeptName = Mid(Me.propDeptName, 1, Me.propDeptName.Length - 1)
                 If Me.propDeptID <> "" Then Me.propDeptID = Mid(Me.propDeptID, 1, Me.propDeptID.Length - 1)
 
