@@ -57,6 +57,7 @@ Public Class frmLOV_Employee
             txtEmployee.SelectionStart = txtEmployee.TextLength
             txtEmployee.Focus()
         End If
+        Me.Text = Me.Text.Replace(" - SINGLE", "").Replace(" - MULTIPLE", "")
         If LovSelectionType = enmLovType.SINGLES Then
             Me.Text = Me.Text + " - SINGLE"
             lblSelectionType.Text = "Press ENTER for Select"
@@ -164,6 +165,7 @@ Public Class frmLOV_Employee
     Private Sub GetResult()
 
         If LovSelectionType = enmLovType.SINGLES Then
+            If grd.CurrentRow Is Nothing Then Exit Sub
             propEmployee = grd.Item(grdEnum.Employee, grd.CurrentRow.Index).Value
             propID = grd.Item(grdEnum.ID, grd.CurrentRow.Index).Value
 
@@ -174,6 +176,7 @@ Public Class frmLOV_Employee
                     propEmployee = propEmployee + "'" & grdDetail.Item(grdEnum.Employee, i).Value & "',"
                 Next
             Else
+                If grd.CurrentRow Is Nothing Then Exit Sub
                 propID = "'" & grd.Item(grdEnum.ID, grd.CurrentRow.Index).Value & "',"
                 propEmployee = "'" & grd.Item(grdEnum.Employee, grd.CurrentRow.Index).Value & "',"
             End If
