@@ -7,6 +7,7 @@ Public Class frmLOV_GalMenus
     Private MenuName As String
     Private ID As Integer
     Private KeyStrock As String
+    Private KeyStrockPending As Boolean = True
     Private Enum grdEnum
         SNo
         MenuName
@@ -18,6 +19,7 @@ Public Class frmLOV_GalMenus
         End Get
         Set(ByVal value As String)
             KeyStrock = value
+            KeyStrockPending = True
         End Set
     End Property
     Public Property propMenuName() As String
@@ -50,8 +52,11 @@ Public Class frmLOV_GalMenus
     End Sub
 
     Private Sub frmLOV_GalMenus_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        txtFormName.Text = propKeystrock
-        txtFormName.SelectionStart = txtFormName.TextLength
+        If KeyStrockPending Then
+            txtFormName.Text = propKeystrock
+            txtFormName.SelectionStart = txtFormName.TextLength
+            KeyStrockPending = False
+        End If
         txtFormName.Focus()
     End Sub
 
