@@ -5,6 +5,7 @@ Public Class frmLOV_Groups
     Dim GroupName As String
     Dim KeyStrock As String
     Dim UserID As Integer
+    Dim blnSaved As Boolean
     Public LovSelectionType As enmLovType
 
     Private Enum grdEnum
@@ -52,10 +53,10 @@ Public Class frmLOV_Groups
             txtAgent.Focus()
         End If
         If LovSelectionType = enmLovType.SINGLES Then
-            Me.Text = Me.Text & " - SINGLE"
+            If Not Me.Text.EndsWith(" - SINGLE") Then Me.Text = Me.Text & " - SINGLE"
             lblSelectionType.Text = "Press ENTER for Select"
         Else
-            Me.Text = Me.Text & " - MULTIPLE"
+            If Not Me.Text.EndsWith(" - MULTIPLE") Then Me.Text = Me.Text & " - MULTIPLE"
             lblSelectionType.Text = "Press 'Y' for Select"
         End If
     End Sub
@@ -136,6 +137,7 @@ Public Class frmLOV_Groups
         End If
     End Sub
     Private Sub GetResult()
+        If grd.CurrentRow Is Nothing AndAlso (LovSelectionType = enmLovType.SINGLES OrElse grdDetail.Rows.Count = 0) Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             propGroupName = grd.Item(grdEnum.GroupName, grd.CurrentRow.Index).Value
             propID = grd.Item(grdEnum.ID, grd.CurrentRow.Index).Value
@@ -190,7 +192,7 @@ Public Class frmLOV_Groups
                 Else
                     SaveData()
                     SearchValues()
-                    GetResult()
+                    If blnSaved Then GetResult()
                 End If
             End If
         End If
@@ -199,6 +201,7 @@ Public Class frmLOV_Groups
         Dim cmd As New SqlClient.SqlCommand
         Dim trans As SqlClient.SqlTransaction = Nothing
         Dim nRowsAffected As Integer
+        blnSaved = False
         Try
             If conn.State = ConnectionState.Closed Then conn.Open()
             cmd = New SqlClient.SqlCommand
@@ -211,13 +214,14 @@ Public Class frmLOV_Groups
             nRowsAffected = comman_cls_obj.ExecuteNonQuery_Conn(cmd, sql)
 
             trans.Commit()
+            blnSaved = True
 
             MsgBox("Data Saved Sucessfully.", MsgBoxStyle.Information)
         Catch ex As Exception
-            trans.Rollback()
+            If trans IsNot Nothing Then trans.Rollback()
             MsgBox(ex.Message)
         Finally
-            trans.Dispose()
+            If trans IsNot Nothing Then trans.Dispose()
             cmd.Dispose()
 
         End Try
