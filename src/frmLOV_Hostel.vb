@@ -67,10 +67,10 @@ Public Class frmLOV_Hostel
             txtName.Focus()
         End If
         If LovSelectionType = enmLovType.SINGLES Then
-            Me.Text = Me.Text & " - SINGLE"
+            If Not Me.Text.EndsWith(" - SINGLE") Then Me.Text = Me.Text & " - SINGLE"
             lblSelectionType.Text = "Press ENTER for Select"
         Else
-            Me.Text = Me.Text & " - MULTIPLE"
+            If Not Me.Text.EndsWith(" - MULTIPLE") Then Me.Text = Me.Text & " - MULTIPLE"
             lblSelectionType.Text = "Press 'Y' for Select"
         End If
     End Sub
@@ -172,6 +172,7 @@ Public Class frmLOV_Hostel
 
     Private Sub GetResult()
         If LovSelectionType = enmLovType.SINGLES Then
+            If grd.CurrentRow Is Nothing Then Exit Sub
             propHostelName = grd(grdEnum.HostelName, grd.CurrentRow.Index).Value
             propID = grd(grdEnum.ID, grd.CurrentRow.Index).Value
         Else
@@ -184,6 +185,7 @@ Public Class frmLOV_Hostel
             Else
                 ' In MULTIPLE mode with nothing collected yet, the highlighted row is returned as
                 ' a one-item list.
+                If grd.CurrentRow Is Nothing Then Exit Sub
                 propID = QuoteListItem(grd(grdEnum.ID, grd.CurrentRow.Index).Value)
                 propHostelName = QuoteListItem(grd(grdEnum.HostelName, grd.CurrentRow.Index).Value)
             End If
@@ -216,12 +218,13 @@ Public Class frmLOV_Hostel
     End Sub
 
     Private Sub cmdExit_Click(sender As Object, e As EventArgs)
-        If MsgBox("Do you want to exit entry", vbCritical + vbYesNo + vbQuestion, "Warring") = vbYes Then
+        If MsgBox("Do you want to exit entry", vbYesNo + vbQuestion, "Warring") = vbYes Then
             Me.Close()
         End If
     End Sub
 
     Private Sub grd_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grd.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             GetResult()
         Else
