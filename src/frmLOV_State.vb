@@ -93,8 +93,8 @@ Public Class frmLOV_State
             GetResult()
         ElseIf e.KeyCode = Keys.F5 Then
             SearchValues()
-        ElseIf e.KeyCode = Keys.Enter Then
-            ' Enter moves focus to the next control.
+        ElseIf e.KeyCode = Keys.Enter AndAlso Not (grd.Focused AndAlso LovSelectionType = enmLovType.SINGLES) Then
+            ' Enter moves focus to the next control, except on the grid in single mode, where it selects.
             SendKeys.Send("{tab}")
         End If
     End Sub
@@ -211,6 +211,7 @@ Public Class frmLOV_State
     ''' </summary>
     Private Sub GetResult()
         If LovSelectionType = enmLovType.SINGLES Then
+            If grd.CurrentRow Is Nothing Then Exit Sub
             propState = grd.Item(grdEnum.State, grd.CurrentRow.Index).Value
             propID = grd.Item(grdEnum.ID, grd.CurrentRow.Index).Value
         Else
@@ -233,10 +234,11 @@ Public Class frmLOV_State
     End Sub
 
     Private Sub cmdExit_Click(sender As Object, e As EventArgs) Handles cmdExit.Click
-        If MsgBox("Do you want to exit entry", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Warring") = MsgBoxResult.Yes Then Me.Close() Else Exit Sub
+        If MsgBox("Do you want to exit entry", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Warring") = MsgBoxResult.Yes Then Me.Close() Else Exit Sub
     End Sub
 
     Private Sub grd_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grd.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             GetResult()
         Else
@@ -248,6 +250,7 @@ Public Class frmLOV_State
     ''' Adds the current grd row to the final-selection grid, skipping any ID already listed there.
     ''' </summary>
     Private Sub GetDataInFinalGrid()
+        If grd.CurrentRow Is Nothing Then Exit Sub
         For i As Integer = 0 To grdDetail.Rows.Count - 1
             ' IDs are compared as numbers, so text differences in the cell values do not make
             ' duplicates.
