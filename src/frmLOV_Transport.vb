@@ -157,6 +157,7 @@ Public Class frmLOV_Transport
     Private Sub GetResult()
 
         If LovSelectionType = enmLovType.SINGLES Then
+            If grd.CurrentRow Is Nothing Then Exit Sub
             propVehicleNo = grd.Item(1, grd.CurrentRow.Index).Value
             propID = grd.Item(2, grd.CurrentRow.Index).Value
         Else
@@ -166,6 +167,7 @@ Public Class frmLOV_Transport
                     propVehicleNo = propVehicleNo & QuoteSqlLiteral(grdDetail.Item(1, index).Value) & ","
                 Next
             Else
+                If grd.CurrentRow Is Nothing Then Exit Sub
                 propID = QuoteSqlLiteral(grd.Item(2, grd.CurrentRow.Index).Value) & ","
                 propVehicleNo = QuoteSqlLiteral(grd.Item(1, grd.CurrentRow.Index).Value) & ","
             End If
