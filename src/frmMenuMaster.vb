@@ -92,16 +92,17 @@ Public Class frmMenuMaster
     ''' <summary>
     ''' The ID box is cleared so the next Save inserts a new row. Clearing a non-empty txtParentMenu
     ''' fires its TextChanged handler. That handler refills level and index from txtParentMenu.Tag,
-    ''' which is not cleared here.
+    ''' so the Tag is cleared first and level and index are cleared after it.
     ''' </summary>
     Private Sub Set_DeFault()
         txtMenuCaption.Focus()
 
         txtMenuCaption.Clear()
-        txtMenuLevel.Clear()
         txtObjectName.Clear()
-        txtObjectIndex.Clear()
+        txtParentMenu.Tag = Nothing
         txtParentMenu.Clear()
+        txtMenuLevel.Clear()
+        txtObjectIndex.Clear()
         txtSearchingMenuCaption.Clear()
         txtSearchingParentMenu.Clear()
         txtMenuMasterID.Clear()
