@@ -195,11 +195,13 @@ Public Class frmPanelCompanyMaster
 
                     sql = "Update CompanyMaster Set DeActivate = 0 where Sno = " & Val(grd.Item(grdEnum.ID, e.RowIndex).Value)
                     ChangeCellColour(grd, e.RowIndex, 6, Color.White, Color.Black, FontStyle.Regular)
+                    grd.Item(grdEnum.Status_DeActivate, e.RowIndex).Value = 0
 
                 ElseIf Val(grd.Item(grdEnum.Status_DeActivate, e.RowIndex).Value) = 0 Then
 
                     sql = "Update CompanyMaster Set DeActivate = 1 where Sno = " & Val(grd.Item(grdEnum.ID, e.RowIndex).Value)
                     ChangeCellColour(grd, e.RowIndex, 6, Color.LightGray, Color.Black, FontStyle.Strikeout)
+                    grd.Item(grdEnum.Status_DeActivate, e.RowIndex).Value = 1
 
                 End If
                 comman_cls_obj.ExecuteNonQuery(sql)
