@@ -70,7 +70,6 @@ Public Class frmPendingAmountList
 
             sql = " Select CM.* , CGM.Name GroupName, CGM.SNO GroupID, CRD.ReturnName, CRD.ReturnTypeID, CRD.DueDate, CRD.Amount from CompanyMaster CM " & _
                             "Left outer join CompanyGroupMaster CGM on CM.GroupID  = CGM.SNo " & _
-                            "                       Left Outer Join ReturnDetails RD on CM.SNo = RD.CompanyID " & _
                             "                       Inner Join CompanyReturnDetails CRD on CRD.CompID = CM.SNo  where 1 = 1  "
 
             sql += comman_cls_obj.getWildCardSQLTextBoxWithCheckBox("CM.PersonName", txtPersonName, chkWildCard)
@@ -298,7 +297,7 @@ Public Class frmPendingAmountList
     End Sub
 
     Private Sub grd_CellMouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles grd.CellMouseDoubleClick
-        If e.ColumnIndex = grdEnum.Pan Then
+        If e.ColumnIndex = grdEnum.Pan AndAlso e.RowIndex >= 0 Then
             If comman_cls_obj.GetFormPermission("ADD", frmCompanyMaster.Name, "Y") = True Then
                 frmCompanyMaster.Close()
                 Dim forms As New frmCompanyMaster()
@@ -357,7 +356,7 @@ Public Class frmPendingAmountList
                             C.Value.ToString.ToLower.Trim.Contains(txtSearchInGrid.Text.ToString.ToLower.Trim) Then
                             grd.ClearSelection()
                             grd.FirstDisplayedScrollingRowIndex = R.Index
-                            Exit For
+                            Exit Sub
 
                         End If
                     Next
