@@ -90,7 +90,7 @@ Public Class frmPendingList
         Try
             sql = " Select CM.* , CGM.Name GroupName, CGM.SNO GroupID, CRD.ReturnName, CRD.ReturnTypeID, CRD.DueDate, CRD.AcknowladgeNo, CRD.AcknowladgeDate, CRD.Remarks " & _
                   " from CompanyMaster CM Left outer join CompanyGroupMaster CGM on CM.GroupID  = CGM.SNo " & _
-                  "                       Left Outer Join ReturnDetails RD on CM.SNo = RD.CompanyID " & _
+                  "                       Left Outer Join (Select Distinct CompanyID From ReturnDetails) RD on CM.SNo = RD.CompanyID " & _
                   "                       Inner Join CompanyReturnDetails CRD on CRD.CompID = CM.SNo  where 1 = 1  "
 
 
@@ -426,7 +426,14 @@ Public Class frmPendingList
                           "AcknowladgeNo = '" & Replace(Convert.ToString(grd.Item(grdEnum.AcknowladgeMentNo, e.RowIndex).Value), "'", "''") & "' ," & _
                           " AcknowladgeDate = '" & Format(CDate(grd.Item(grdEnum.AcknowDate, e.RowIndex).Value), "MM/dd/yyyy") & "' " & _
                           " Where Sno = " & ds.Tables(0).Rows(0).Item("SNo")
-                    comman_cls_obj.ExecuteNonQuery(sql)
+                    cmd = New SqlClient.SqlCommand
+                    comman_cls_obj.connectionString(conn)
+                    Trans = conn.BeginTransaction()
+                    cmd.Transaction = Trans
+                    cmd.Connection = conn
+                    cmd.CommandType = CommandType.Text
+                    cmd.CommandText = sql
+                    cmd.ExecuteNonQuery()
                     ChangeCellColour(grd, e.RowIndex, 9, Color.Green, Color.White, FontStyle.Regular)
 
                     ' Deletes any existing row for the next due date first, so saving twice leaves
@@ -434,13 +441,9 @@ Public Class frmPendingList
                     sql = "Delete from CompanyReturnDetails Where CompID = " & Val(grd.Item(grdEnum.CompanyID, e.RowIndex).Value) & " AND " & _
                           " ReturnTypeID = " & Val(grd.Item(grdEnum.ReturnTypeID, e.RowIndex).Value) & " AND " & _
                           " DueDate = '" & Format(newDate, "MM/dd/yyyy") & "'"
-                    comman_cls_obj.ExecuteNonQuery(sql)
+                    cmd.CommandText = sql
+                    cmd.ExecuteNonQuery()
                     ''''''''''''''''''---------------------''''''''''''''''''''''''''''''''''''
-                    cmd = New SqlClient.SqlCommand
-                    comman_cls_obj.connectionString(conn)
-                    Trans = conn.BeginTransaction()
-                    cmd.Transaction = Trans
-                    cmd.Connection = conn
                     cmd.CommandText = "CompanyReturnDetails_InsertUpdate"
                     cmd.CommandType = CommandType.StoredProcedure
 
@@ -463,7 +466,7 @@ Public Class frmPendingList
                 MsgBox("Data Saved.", MsgBoxStyle.Information, "Saved")
             End If
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
             MsgBox(ex.Message, MsgBoxStyle.Critical, "")
         End Try
 
@@ -527,7 +530,7 @@ Public Class frmPendingList
                         If cell.Value.ToString.ToLower.Trim.Contains(txtSearchInGrid.Text.ToString.ToLower.Trim) Then
                             grd.ClearSelection()
                             grd.FirstDisplayedScrollingRowIndex = row.Index
-                            Exit For
+                            Exit Sub
                         End If
                     End If
                 Next
@@ -590,7 +593,7 @@ Public Class frmPendingList
     End Sub
 
     Private Sub cmdBottom_Click(sender As Object, e As EventArgs) Handles cmdBottom.Click
-        grd.FirstDisplayedScrollingRowIndex = grd.Rows.Count - 1
+        If grd.Rows.Count > 0 Then grd.FirstDisplayedScrollingRowIndex = grd.Rows.Count - 1
     End Sub
 
     Private Sub cmdUnHide_Click(sender As Object, e As EventArgs) Handles cmdUnHide.Click
