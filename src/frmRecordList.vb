@@ -231,7 +231,7 @@ Public Class frmRecordList
                         If c.Value.ToString.ToLower().Trim().Contains(txtSearchGroup.Text.ToString.ToLower().Trim()) Then
                             grdGroup.ClearSelection()
                             grdGroup.FirstDisplayedScrollingRowIndex = r.Index
-                            Exit For
+                            Exit Sub
                         End If
                     End If
                 Next
@@ -356,9 +356,9 @@ Public Class frmRecordList
 
             If e.ColumnIndex = colsCompany.openFolder Then
 
-                ' The group comes from the group grid's current row and the assessee from this
-                ' grid's current row, not from e.RowIndex.
-                tempgroup = grdGroup.Item(colsgrp.ID, grdGroup.CurrentRow.Index).Value
+                ' The group ID and the assessee both come from this grid's current row, not from
+                ' e.RowIndex.
+                tempgroup = grd.Item(colsCompany.GroupID, grd.CurrentRow.Index).Value
                 tempAssesse = grd.Item(colsCompany.ID, grd.CurrentRow.Index).Value
                 lstyears.Items.Clear()
                 txtGroupAsssesse.Text = grdGroup.Item(colsgrp.GroupName, grdGroup.CurrentRow.Index).Value & " -> " & grd.Item(colsCompany.AssesseName, grd.CurrentRow.Index).Value
@@ -378,7 +378,7 @@ Public Class frmRecordList
 
                 ' Any column other than openFolder lists the year folders instead of opening the
                 ' folder in Explorer.
-                tempgroup = grdGroup.Item(colsgrp.ID, grdGroup.CurrentRow.Index).Value
+                tempgroup = grd.Item(colsCompany.GroupID, grd.CurrentRow.Index).Value
                 tempAssesse = grd.Item(colsCompany.ID, grd.CurrentRow.Index).Value
                 lstyears.Items.Clear()
                 txtGroupAsssesse.Text = grdGroup.Item(colsgrp.GroupName, grdGroup.CurrentRow.Index).Value & " -> " & grd.Item(colsCompany.AssesseName, grd.CurrentRow.Index).Value
@@ -392,8 +392,8 @@ Public Class frmRecordList
                 Dim dirInfo = New DirectoryInfo(SERVER_FOLDER_ADDRESS & "\" & tempgroup & "\" & tempAssesse)
                 Dim i As Integer = 1
                 ' Each year folder name is added as a string and its subfolders are added right
-                ' after it as DirectoryInfo items, so the list holds both kinds and lstyears_Click
-                ' relies on ToString of either.
+                ' after it as "year\subfolder" strings, so lstyears_Click can append any item's
+                ' text to the assessee folder.
                 For Each yearDir As DirectoryInfo In dirInfo.GetDirectories
                     lstyears.Items.Add(yearDir.Name)
                     GetDirectoryAndSubDirectory(yearDir, lstyears.Items.Count())
@@ -412,7 +412,7 @@ Public Class frmRecordList
         ' Note: returns directory names including path. When you just want names use dir.Name
 
         For Each Subdir As DirectoryInfo In parentDir.GetDirectories
-            lstyears.Items.Add(Subdir)
+            lstyears.Items.Add(parentDir.Name & "\" & Subdir.Name)
         Next
     End Sub
 
@@ -513,6 +513,7 @@ Public Class frmRecordList
     Private Sub cmdScanDocuments_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdScanDocuments.Click
         ' The account text and target folder go through shared Connection fields rather than
         ' parameters, and are set before the modal dialog opens.
+        If grd.CurrentRow Is Nothing Then Exit Sub
         Connection.Current_Scan_Account_Details = "Account : " & grd.Item(colsCompany.AssesseName, grd.CurrentRow.Index).Value & "|  PAN : " & grd.Item(colsCompany.PANNo, grd.CurrentRow.Index).Value
         Connection.Current_Scan_Account_Path = lblCurrentPath.Text
         With frmScanDocuments
