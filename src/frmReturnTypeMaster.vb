@@ -110,7 +110,7 @@ Public Class frmReturnTypeMaster
             Clear_Fields()
         Catch ex As Exception
             MsgBox(ex.Message)
-            trn.Rollback()
+            If trn IsNot Nothing AndAlso trn.Connection IsNot Nothing Then trn.Rollback()
         Finally
             conn.Close()
             cmd.Dispose()
@@ -178,7 +178,7 @@ Public Class frmReturnTypeMaster
                 Call Clear_Fields()
             End If
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -309,7 +309,6 @@ Public Class frmReturnTypeMaster
             OpenFileDialog1.Title = "Select JPG format Image file only."
             OpenFileDialog1.InitialDirectory = "c:\"
 
-            OpenFileDialog1.ShowDialog()
 
             If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 Dim objDetl As System.IO.FileInfo
@@ -334,7 +333,9 @@ Public Class frmReturnTypeMaster
                     objGrap.Dispose()
                     fullSizeImg.Dispose()
 
-                    thumbImg.Save(OpenFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    Dim thumbPath As String = System.IO.Path.GetTempFileName()
+                    thumbImg.Save(thumbPath, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    OpenFileDialog1.FileName = thumbPath
                     thumbImg.Dispose()
 
 
@@ -359,22 +360,27 @@ Public Class frmReturnTypeMaster
     ''' Changes only the grid cell; nothing is written to the database here.
     ''' </summary>
     Private Sub MonthlyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MonthlyToolStripMenuItem.Click
+        If grd.CurrentRow Is Nothing Then Exit Sub
         grd.Item(cols.ReturnType, grd.CurrentRow.Index).Value = "Monthly"
     End Sub
 
     Private Sub QuarterlyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles QuarterlyToolStripMenuItem.Click
+        If grd.CurrentRow Is Nothing Then Exit Sub
         grd.Item(cols.ReturnType, grd.CurrentRow.Index).Value = "Quarterly"
     End Sub
 
     Private Sub HalfYearlyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HalfYearlyToolStripMenuItem.Click
+        If grd.CurrentRow Is Nothing Then Exit Sub
         grd.Item(cols.ReturnType, grd.CurrentRow.Index).Value = "Half-Yearly"
     End Sub
 
     Private Sub YearlyToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles YearlyToolStripMenuItem.Click
+        If grd.CurrentRow Is Nothing Then Exit Sub
         grd.Item(cols.ReturnType, grd.CurrentRow.Index).Value = "Yearly"
     End Sub
 
     Private Sub NAToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NAToolStripMenuItem.Click
+        If grd.CurrentRow Is Nothing Then Exit Sub
         grd.Item(cols.ReturnType, grd.CurrentRow.Index).Value = "N.A."
     End Sub
 
