@@ -208,9 +208,9 @@ Public Class frmSaleInvoice
             Exit Sub
         End If
 
-        ' A record counts as selected once txtCompID holds an assesse id. The rows removed are
-        ' those keyed by txtInvoiceID.
-        If Val(txtCompID.Text) <= 0 Then
+        ' A record counts as selected once txtInvoiceID holds a saved invoice id. The rows removed
+        ' are those keyed by txtInvoiceID.
+        If Val(txtInvoiceID.Text) <= 0 Then
             MsgBox("Please Select record for delete.", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -233,8 +233,12 @@ Public Class frmSaleInvoice
             cmd.Transaction = Trans
             cmd.Connection = conn
 
-            ' Lines are deleted before the master row. Both are keyed by the invoice SNo and run
-            ' in one transaction, so either both go or neither does.
+            ' The linked return rows are set back to InvoiceID 0, then lines are deleted before the
+            ' master row. All are keyed by the invoice SNo and run in one transaction, so either all
+            ' go or none does.
+            strSql = " Update CompanyReturnDetails Set InvoiceDetailID = 0 , InvoiceID = 0 WHERE InvoiceID = " & Val(txtInvoiceID.Text)
+            comman_cls_obj.ExecuteNonQuery_Conn(cmd, strSql)
+
             strSql = "Delete from InvoiceDetails Where SNo = " & Val(txtInvoiceID.Text)
             comman_cls_obj.ExecuteNonQuery_Conn(cmd, strSql)
 
@@ -339,7 +343,7 @@ Public Class frmSaleInvoice
                     .pGroupID = Val(grd.Item(cols.GroupID, i).Value)
                     .pReturnTypeID = Val(grd.Item(cols.ReturnTypeID, i).Value)
                     .pReturnDetailSno = Val(grd.Item(cols.ReturnDetailID, i).Value)
-                    .pDueDate = CDate(grd.Item(cols.DueDate, i).Value)
+                    .pDueDate = If(CStr(grd.Item(cols.DueDate, i).Value) = "", CDate("01/01/1900"), CDate(grd.Item(cols.DueDate, i).Value))
                     .pAmount = Val(grd.Item(cols.Amount, i).Value)
                     .pDetailID = 0
                 End With
@@ -379,11 +383,11 @@ Public Class frmSaleInvoice
     End Sub
 
     ''' <summary>
-    ''' Which right is checked depends on txtCompID, not on the invoice id. With an assesse loaded
+    ''' Which right is checked depends on txtInvoiceID. With a saved invoice loaded
     ''' the edit right is required; otherwise the add right is required.
     ''' </summary>
     Private Function isValid() As Boolean
-        If Val(txtCompID.Text) > 0 Then
+        If Val(txtInvoiceID.Text) > 0 Then
             If lblEdit.ForeColor = Color.LightCoral Then
 
                 MsgBox(RESTRICTED_MESSAGE_EDIT, MsgBoxStyle.Critical)
@@ -721,7 +725,7 @@ Public Class frmSaleInvoice
     ''' The tick is toggled by hand on column 0, then EndEdit commits it before the ticks are read.
     ''' Ticked ids are joined with commas; for example, rows with ids 12 and 15 give "12,15" once
     ''' the trailing comma is cut. With nothing ticked, the fee grid is emptied and
-    ''' fill_FeeSetupGrid is not called, so the totals keep their last values.
+    ''' fill_FeeSetupGrid is not called, so the totals are recalculated here.
     ''' </summary>
     Private Sub grdAssesseList_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdAssesseList.CellClick
 
@@ -749,6 +753,7 @@ Public Class frmSaleInvoice
             End If
 
             grd.Rows.Clear()
+            Calculate()
 
             If vAllIDs = "" Then Exit Sub
             'exclude last comma

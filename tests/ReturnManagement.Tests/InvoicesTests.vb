@@ -52,6 +52,7 @@ Public Class InvoicesTests
 
             Harness.Invoke(g, "cmdDelete_Click", Nothing, EventArgs.Empty)
             Assert.Equal(0, CInt(Harness.Scalar("SELECT COUNT(*) FROM InvoiceMaster WHERE SNo = " & key)))
+            Assert.Equal(0, CInt(Harness.Scalar("SELECT InvoiceID FROM CompanyReturnDetails WHERE CompID = " & id)))
             g.Close()
         End Using
     End Sub
