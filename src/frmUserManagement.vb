@@ -294,6 +294,7 @@ Public Class frmUserManagement
 
     Private Sub Menu_Save_Update(ByVal r As Integer)
 
+        Dim saved As Boolean = False
         Dim tran As SqlTransaction
         tran = Nothing
 
@@ -329,13 +330,21 @@ Public Class frmUserManagement
             End If
 
             tran.Commit()
+            saved = True
         Catch ex As Exception
             tran.Rollback()
-            MsgBox("Data not Saved Sucessfully.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
+            MsgBox("Data not Saved Sucessfully." & vbCrLf & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
         Finally
             conn.Close()
             cmd.Dispose()
         End Try
+        If Not saved Then
+            Dim c As Integer = grdMenu.CurrentCell.ColumnIndex
+            Call ShowMenuData()
+            If r < grdMenu.Rows.Count Then
+                grdMenu.CurrentCell = grdMenu.Item(c, r)
+            End If
+        End If
 
     End Sub
 
