@@ -168,7 +168,7 @@ Partial Class frmUserMaster
         '
         'txtMailFooter
         '
-        Me.txtMailFooter.Location = New System.Drawing.Point(3, 174)
+        Me.txtMailFooter.Location = New System.Drawing.Point(560, 5)
         Me.txtMailFooter.Multiline = True
         Me.txtMailFooter.Name = "txtMailFooter"
         Me.txtMailFooter.Size = New System.Drawing.Size(278, 102)
@@ -177,7 +177,7 @@ Partial Class frmUserMaster
         'Label11
         '
         Me.Label11.AutoSize = True
-        Me.Label11.Location = New System.Drawing.Point(3, 564)
+        Me.Label11.Location = New System.Drawing.Point(490, 9)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(65, 13)
         Me.Label11.TabIndex = 20
