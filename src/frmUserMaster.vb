@@ -150,7 +150,7 @@ Public Class frmUserMaster
 
 
         Catch ex As Exception
-            myTrans.Rollback()
+            If myTrans IsNot Nothing AndAlso myTrans.Connection IsNot Nothing Then myTrans.Rollback()
             MsgBox(ex.Message())
         Finally
             conn.Close()
