@@ -25,9 +25,10 @@ Public Class cls_galUserManagement
             cmd.Parameters.AddWithValue("@MenuMasterID", obj.pMenuMasterID)
             cmd.ExecuteNonQuery()
         Catch ex As Exception
-            ' The failure is shown in a message box and not rethrown, so the caller carries on as
-            ' if the insert had succeeded.
+            ' The failure is shown in a message box and then rethrown, so the caller can roll back
+            ' its transaction.
             MsgBox(ex.Message & vbCrLf & "Error during Insert in UserManagement")
+            Throw
         End Try
     End Sub
 
@@ -52,6 +53,7 @@ Public Class cls_galUserManagement
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & "Error during Update in UserManagement")
+            Throw
         End Try
     End Sub
 
@@ -65,6 +67,7 @@ Public Class cls_galUserManagement
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & "Error during Delete in UserManagement")
+            Throw
         End Try
     End Sub
 End Class
