@@ -142,6 +142,7 @@ Public Class mdiNew
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub cmdHideLeftPanel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHideLeftPanel.Click
@@ -308,7 +309,7 @@ Public Class mdiNew
     End Sub
     Private Sub mdiNew_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         If tempClosing = 0 Then
-            If MsgBox("Do you want to close the Application ?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Exit") = MsgBoxResult.No Then
+            If MsgBox("Do you want to close the Application ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Exit") = MsgBoxResult.No Then
                 e.Cancel = True
             End If
         End If
@@ -371,6 +372,7 @@ Public Class mdiNew
     End Sub
     Private Sub txtMenuSearch_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtMenuSearch.KeyPress
         If Asc(e.KeyChar) <> 8 Then
+            If Not Char.IsControl(e.KeyChar) Then txtMenuSearch.SelectedText = e.KeyChar.ToString : e.Handled = True
             Dim ds As DataSet = Nothing
             Try
                 sql = " Select gm.MenuName ,um.MenuMasterID From UserManagement um left outer join MenuMaster gm on um.MenuMasterID = gm.MenuMasterID " & _

@@ -32,7 +32,7 @@ Public Class MainWindowTests
     Public Sub MenuSearchListsTheScreensMatchingTheTypedText()
         Using h As New Harness()
             Dim m = Main()
-            m.txtMenuSearch.Text = "Advocate Maste"
+            m.txtMenuSearch.Text = "Advocate Maste" : m.txtMenuSearch.SelectionStart = m.txtMenuSearch.TextLength
             Harness.Invoke(m, "txtMenuSearch_KeyPress", m.txtMenuSearch, New KeyPressEventArgs("r"c))
             Assert.Equal(1, m.lstMenuSearch.Items.Count)
             Assert.Equal(Harness.Scalar("SELECT MenuMasterID FROM MenuMaster WHERE ObjectName = 'frmAdvocateMaster'"), CType(m.lstMenuSearch.Items(0), DataRowView)("MenuMasterID"))
@@ -44,17 +44,24 @@ Public Class MainWindowTests
         Using h As New Harness()
             Dim m = Main()
             Dim rt As TreeNode = Nodes(m.trvMenu.Nodes).First(Function(x) x.Text = "Return Type Master")
-            Click(m, rt, MouseButtons.Right) : Harness.Invoke(m, "Favorites_Click", Nothing, EventArgs.Empty)
-            Click(m, rt, MouseButtons.Right) : Harness.Invoke(m, "Favorites_Click", Nothing, EventArgs.Empty)
-            Click(m, m.trvMenu.Nodes(0).Nodes(0), MouseButtons.Right) : Harness.Invoke(m, "Favorites_Click", Nothing, EventArgs.Empty)
-            Assert.Equal({"This menu is already in Favorite list", "System can not add a Parent Menu in Favorite list"}, h.Seen.ToArray)
+            ' A click also opens the row's screen (Open_Form), which the runner can't make (see above)
+            ' and reports, so the row names no screen while this test runs.
+            Connection.comman_cls_obj.ExecuteNonQuery("UPDATE MenuMaster SET ObjectName = '' WHERE MenuMasterID = " & rt.Tag)
+            Try
+                Click(m, rt, MouseButtons.Right) : Harness.Invoke(m, "Favorites_Click", Nothing, EventArgs.Empty)
+                Click(m, rt, MouseButtons.Right) : Harness.Invoke(m, "Favorites_Click", Nothing, EventArgs.Empty)
+                Click(m, m.trvMenu.Nodes(0).Nodes(0), MouseButtons.Right) : Harness.Invoke(m, "Favorites_Click", Nothing, EventArgs.Empty)
+                Assert.Equal({"This menu is already in Favorite list", "System can not add a Parent Menu in Favorite list"}, h.Seen.ToArray)
 
-            m = Main()
-            Dim fav As TreeNode = m.trvMenu.Nodes(1).Nodes.Cast(Of TreeNode).Single(Function(x) x.Text = "Return Type Master")
-            Click(m, fav, MouseButtons.Right)
-            Assert.Equal("Remove", m.cmdFavorites.Text)
-            Harness.Invoke(m, "Favorites_Click", Nothing, EventArgs.Empty)
-            Assert.Equal(0, CInt(Harness.Scalar("SELECT COUNT(*) FROM MenuFavorites WHERE galMenuID = " & rt.Tag)))
+                m = Main()
+                Dim fav As TreeNode = m.trvMenu.Nodes(1).Nodes.Cast(Of TreeNode).Single(Function(x) x.Text = "Return Type Master")
+                Click(m, fav, MouseButtons.Right)
+                Assert.Equal("Remove", m.cmdFavorites.Text)
+                Harness.Invoke(m, "Favorites_Click", Nothing, EventArgs.Empty)
+                Assert.Equal(0, CInt(Harness.Scalar("SELECT COUNT(*) FROM MenuFavorites WHERE galMenuID = " & rt.Tag)))
+            Finally
+                Connection.comman_cls_obj.ExecuteNonQuery("UPDATE MenuMaster SET ObjectName = 'frmReturnTypeMaster' WHERE MenuMasterID = " & rt.Tag)
+            End Try
         End Using
     End Sub
 
