@@ -61,7 +61,7 @@ Public Class frmAdvanceTaxEntry
 
     Private Sub cmdExit_Click(sender As System.Object, e As System.EventArgs) Handles cmdExit.Click
 
-        If MsgBox("Doy you want to Exit?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Exit") = MsgBoxResult.Yes Then
+        If MsgBox("Doy you want to Exit?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Exit") = MsgBoxResult.Yes Then
             Me.Close()
         End If
     End Sub
@@ -71,7 +71,7 @@ Public Class frmAdvanceTaxEntry
         ' asked.
         If lblAdd.ForeColor = Color.LightCoral Then
             MsgBox(RESTRICTED_MESSAGE_ADD, MsgBoxStyle.Critical)
-        ElseIf MsgBox("Do you want to Add New Entry?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "New Entry") = MsgBoxResult.Yes Then
+        ElseIf MsgBox("Do you want to Add New Entry?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "New Entry") = MsgBoxResult.Yes Then
             Clear_Fields()
         End If
 

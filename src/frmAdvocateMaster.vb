@@ -89,7 +89,7 @@ Public Class frmAdvocateMaster
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
-        If MsgBox("Doy you want to Exit?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.Critical, "Exit") = MsgBoxResult.Yes Then
+        If MsgBox("Doy you want to Exit?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Exit") = MsgBoxResult.Yes Then
             Me.Close()
         End If
     End Sub
@@ -99,7 +99,7 @@ Public Class frmAdvocateMaster
             MsgBox(RESTRICTED_MESSAGE_ADD, MsgBoxStyle.Critical)
             Exit Sub
         End If
-        If MsgBox("Do you want to Add New Agent?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.Critical, "New Entry") = MsgBoxResult.Yes Then
+        If MsgBox("Do you want to Add New Agent?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "New Entry") = MsgBoxResult.Yes Then
             Clear_Fields()
         End If
     End Sub

@@ -191,7 +191,7 @@ Public Class frmCompanyMaster
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
-        If MsgBox("Doy you want to Exit?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Exit") = MsgBoxResult.Yes Then
+        If MsgBox("Doy you want to Exit?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Exit") = MsgBoxResult.Yes Then
             Me.Close()
         Else
             Exit Sub
@@ -204,7 +204,7 @@ Public Class frmCompanyMaster
             Exit Sub
         End If
         Dim intResp As Integer
-        intResp = MsgBox("Do you want to Add New Account?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "New Entry")
+        intResp = MsgBox("Do you want to Add New Account?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "New Entry")
         If intResp = vbYes Then
             Clear_Fields()
         Else

@@ -101,7 +101,7 @@ Public Class frmGroupMaster
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
-        If MsgBox("Doy you want to Exit?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Exit") = MsgBoxResult.Yes Then Me.Close()
+        If MsgBox("Doy you want to Exit?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Exit") = MsgBoxResult.Yes Then Me.Close()
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
@@ -109,7 +109,7 @@ Public Class frmGroupMaster
             MsgBox(RESTRICTED_MESSAGE_ADD, vbCritical)
             Exit Sub
         End If
-        If MsgBox("Do you want to Add New Agent?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "New Entry") = MsgBoxResult.Yes Then
+        If MsgBox("Do you want to Add New Agent?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "New Entry") = MsgBoxResult.Yes Then
             Clear_Fields()
         End If
     End Sub

@@ -181,7 +181,7 @@ Public Class frmLOV_Advovates
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MsgBox("Do you want to exit entry", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Warring") = MsgBoxResult.Yes Then Me.Close()
+        If MsgBox("Do you want to exit entry", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Warring") = MsgBoxResult.Yes Then Me.Close()
     End Sub
 
     Private Sub grd_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grd.CellDoubleClick

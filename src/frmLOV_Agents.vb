@@ -228,7 +228,7 @@ Public Class frmLOV_Agents
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MsgBox("Do you want to exit entry", vbQuestion + vbCritical + vbYesNo, "Warring") = vbYes Then
+        If MsgBox("Do you want to exit entry", vbQuestion + vbYesNo, "Warring") = vbYes Then
             Me.Close()
         End If
     End Sub

@@ -159,7 +159,7 @@ Public Class frmLOV_BankMaster
         SearchValues()
     End Sub
     Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As EventArgs)
-        If MsgBox("Do you want to exit entry", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Warring") = MsgBoxResult.Yes Then
+        If MsgBox("Do you want to exit entry", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Warring") = MsgBoxResult.Yes Then
             Me.Close()
         End If
     End Sub

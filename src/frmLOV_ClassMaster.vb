@@ -225,7 +225,7 @@ Public Class frmLOV_ClassMaster
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If MsgBox("Do you want to exit entry", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Warring") = MsgBoxResult.Yes Then
+        If MsgBox("Do you want to exit entry", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Warring") = MsgBoxResult.Yes Then
             Me.Close()
         Else
             Exit Sub

@@ -193,7 +193,7 @@ Public Class frmLOV_Employee
     End Sub
 
     Private Sub cmdExit_Click(sender As Object, e As EventArgs)
-        If MsgBox("Do you want to exit entry", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Warring") = MsgBoxResult.Yes Then
+        If MsgBox("Do you want to exit entry", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Warring") = MsgBoxResult.Yes Then
             Me.Close()
         End If
     End Sub

@@ -76,7 +76,7 @@ Public Class frmReceiptVoucher
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
 
-        Dim tempPrompt As Integer = MsgBox("Doy you want to Exit?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.Critical, "Exit")
+        Dim tempPrompt As Integer = MsgBox("Doy you want to Exit?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Exit")
         If tempPrompt = vbYes Then
             Me.Close()
         End If
@@ -88,7 +88,7 @@ Public Class frmReceiptVoucher
             Exit Sub
         End If
 
-        If MsgBox("Do you want to Add New Voucher?", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.Critical, "New Voucher") = vbYes Then
+        If MsgBox("Do you want to Add New Voucher?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "New Voucher") = vbYes Then
             Clear_Fields()
         End If
     End Sub

@@ -122,7 +122,7 @@ Public Class frmReturnTypeMaster
     ''' Escape in KeyDown closes the form without this confirmation.
     ''' </summary>
     Private Sub cmdExit_Click(sender As Object, e As EventArgs) Handles cmdExit.Click
-        If MsgBox("Doy you want to Exit?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Exit") = MsgBoxResult.Yes Then Me.Close()
+        If MsgBox("Doy you want to Exit?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Exit") = MsgBoxResult.Yes Then Me.Close()
     End Sub
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
@@ -132,7 +132,7 @@ Public Class frmReturnTypeMaster
 
         End If
 
-        If MsgBox("Do you want to Add New Return Type ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "New Entry") = MsgBoxResult.Yes Then
+        If MsgBox("Do you want to Add New Return Type ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "New Entry") = MsgBoxResult.Yes Then
             Call Clear_Fields()
         End If
     End Sub

@@ -262,7 +262,7 @@ Public Class frmSaleInvoice
     End Sub
 
     Private Sub cmdExit_Click(sender As System.Object, e As System.EventArgs) Handles cmdExit.Click
-        If MsgBox("Doy you want to Exit?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Exit") = MsgBoxResult.Yes Then
+        If MsgBox("Doy you want to Exit?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Exit") = MsgBoxResult.Yes Then
             Me.Close()
         End If
     End Sub
@@ -271,7 +271,7 @@ Public Class frmSaleInvoice
         If lblAdd.ForeColor = Color.LightCoral Then
             MsgBox(RESTRICTED_MESSAGE_ADD, MsgBoxStyle.Critical)
         Else
-            If MsgBox("Do you want to Add New Invoice?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "New Invoice") = MsgBoxResult.Yes Then
+            If MsgBox("Do you want to Add New Invoice?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "New Invoice") = MsgBoxResult.Yes Then
                 Clear_Fields()
             End If
         End If
