@@ -4,6 +4,7 @@ Public Class frmLOV_BankMaster
     Dim ID As String
     Dim BankName As String
     Dim KeyStrock As String
+    Dim SavedOK As Boolean
     Dim UserID As Integer
     Private Enum grdEnum
         SNo
@@ -135,6 +136,7 @@ Public Class frmLOV_BankMaster
         End If
     End Sub
     Private Sub GetResult()
+        If grd.CurrentRow Is Nothing AndAlso (LovSelectionType = enmLovType.SINGLES OrElse grdDetail.Rows.Count = 0) Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             propBankName = grd.Item(grdEnum.BankName, grd.CurrentRow.Index).Value
             propID = grd.Item(grdEnum.ID, grd.CurrentRow.Index).Value
@@ -190,6 +192,7 @@ Public Class frmLOV_BankMaster
                     Exit Sub
                 Else
                     SaveData()
+                    If Not SavedOK Then Exit Sub
                     SearchValues()
                     GetResult()
                 End If
@@ -199,6 +202,7 @@ Public Class frmLOV_BankMaster
     Private Sub SaveData()
         Dim tranSave As SqlClient.SqlTransaction = Nothing
         Dim cmdSave As New SqlClient.SqlCommand
+        SavedOK = False
         Try
             If conn.State = ConnectionState.Closed Then conn.Open()
             cmdSave = New SqlClient.SqlCommand
@@ -211,12 +215,13 @@ Public Class frmLOV_BankMaster
             comman_cls_obj.ExecuteNonQuery_Conn(cmdSave, sql)
 
             tranSave.Commit()
+            SavedOK = True
             MsgBox("Data Saved Sucessfully.", MsgBoxStyle.Information)
         Catch ex As Exception
-            tranSave.Rollback()
+            If tranSave IsNot Nothing Then tranSave.Rollback()
             MsgBox(ex.Message)
         Finally
-            tranSave.Dispose()
+            If tranSave IsNot Nothing Then tranSave.Dispose()
             cmdSave.Dispose()
         End Try
     End Sub

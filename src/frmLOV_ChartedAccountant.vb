@@ -9,6 +9,7 @@ Public Class frmLOV_ChartedAccountant
     Dim ID As String
     Dim CAName As String
     Dim KeyStrock As String
+    Dim SavedOK As Boolean
 
     Dim UserID As Integer
     Public WriteOnly Property propKeyStrock() As String
@@ -67,10 +68,10 @@ Public Class frmLOV_ChartedAccountant
 
 
         If LovSelectionType = enmLovType.SINGLES Then
-            Me.Text = Me.Text & " - SINGLE"
+            If Not Me.Text.EndsWith(" - SINGLE") Then Me.Text = Me.Text & " - SINGLE"
             lblSelectionType.Text = "Press ENTER for Select"
         Else
-            Me.Text = Me.Text & " - MULTIPLE"
+            If Not Me.Text.EndsWith(" - MULTIPLE") Then Me.Text = Me.Text & " - MULTIPLE"
             lblSelectionType.Text = "Press 'Y' for Select"
         End If
     End Sub
@@ -164,6 +165,7 @@ Public Class frmLOV_ChartedAccountant
         End If
     End Sub
     Private Sub GetResult()
+        If grd.CurrentRow Is Nothing AndAlso (LovSelectionType = enmLovType.SINGLES OrElse grdDetail.Rows.Count = 0) Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             propCAName = grd.Item(grdEnum.CAName, grd.CurrentRow.Index).Value
             propID = grd.Item(grdEnum.ID, grd.CurrentRow.Index).Value
@@ -231,6 +233,7 @@ Public Class frmLOV_ChartedAccountant
                     Exit Sub
                 End If
                 SaveData()
+                If Not SavedOK Then Exit Sub
                 SearchValues()
                 GetResult()
             End If
@@ -239,6 +242,7 @@ Public Class frmLOV_ChartedAccountant
     Private Sub SaveData()
         Dim cmd As New SqlCommand
         Dim trns As SqlTransaction = Nothing
+        SavedOK = False
         Try
             If conn.State = ConnectionState.Closed Then
                 conn.Open()
@@ -250,13 +254,14 @@ Public Class frmLOV_ChartedAccountant
             sql = " Insert Into ChartedAccountantMaster (Name) Values ('" & Replace(Trim(txtAgent.Text), "'", "''") & "')"
             comman_cls_obj.ExecuteNonQuery_Conn(cmd, sql)
             trns.Commit()
+            SavedOK = True
             MsgBox("Data Saved Sucessfully.", MsgBoxStyle.Information)
             Exit Sub
         Catch ex As Exception
-            trns.Rollback()
+            If trns IsNot Nothing Then trns.Rollback()
             MsgBox(ex.Message)
         Finally
-            trns.Dispose()
+            If trns IsNot Nothing Then trns.Dispose()
             cmd.Dispose()
 
         End Try
