@@ -88,7 +88,7 @@ Public Class frmAccountantMaster
             Clear_Fields()
         Catch ex As Exception
             MsgBox(ex.Message)
-            My_Trans.Rollback()
+            If My_Trans IsNot Nothing AndAlso My_Trans.Connection IsNot Nothing Then My_Trans.Rollback()
         Finally
             conn.Close()
             cmd.Dispose()
@@ -148,7 +148,7 @@ Public Class frmAccountantMaster
             MsgBox("Data Saved Sucessfully", MsgBoxStyle.Information)
             Clear_Fields()
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
             MsgBox(ex.Message)
         Finally
             conn.Close()

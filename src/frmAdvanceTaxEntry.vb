@@ -154,7 +154,7 @@ Public Class frmAdvanceTaxEntry
                 Clear_Fields()
             End If
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
             MsgBox(ex.Message)
         End Try
     End Sub

@@ -81,7 +81,7 @@ Public Class frmAdvocateMaster
             Clear_Fields()
         Catch ex As Exception
             MsgBox(ex.Message)
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
         Finally
             conn.Close()
             cmd.Dispose()
@@ -145,7 +145,7 @@ Public Class frmAdvocateMaster
             MsgBox("Data Saved Sucessfully", MsgBoxStyle.Information)
             Clear_Fields()
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
             MsgBox(ex.Message)
         Finally
             conn.Close()

@@ -97,7 +97,7 @@ Public Class frmBankMaster
             Clear_Fields()
         Catch ex As Exception
             MsgBox(ex.Message)
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
         Finally
             conn.Close()
             cmd.Dispose()
@@ -163,7 +163,7 @@ Public Class frmBankMaster
             MsgBox("Data Saved Sucessfully", MsgBoxStyle.Information)
             Clear_Fields()
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
             MsgBox(ex.Message)
         Finally
             conn.Close()

@@ -70,7 +70,7 @@ Public Class frmChartedAccountant
             Clear_Fields()
         Catch ex As Exception
             MsgBox(ex.Message)
-            sqlTrans.Rollback()
+            If sqlTrans IsNot Nothing AndAlso sqlTrans.Connection IsNot Nothing Then sqlTrans.Rollback()
         Finally
             conn.Close()
             cmd.Dispose()
@@ -120,7 +120,7 @@ Public Class frmChartedAccountant
             MsgBox("Data Saved Sucessfully", MsgBoxStyle.Information)
             Clear_Fields()
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
             MsgBox(ex.Message)
         Finally
             conn.Close()

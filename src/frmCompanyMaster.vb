@@ -182,7 +182,7 @@ Public Class frmCompanyMaster
             Clear_Fields()
         Catch ex As Exception
             MsgBox(ex.Message)
-            trans.Rollback()
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
         Finally
             conn.Close()
             cmd.Dispose()

@@ -93,7 +93,7 @@ Public Class frmGroupMaster
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            myTrans.Rollback()
+            If myTrans IsNot Nothing AndAlso myTrans.Connection IsNot Nothing Then myTrans.Rollback()
         Finally
             conn.Close()
             mycmd.Dispose()
@@ -173,7 +173,7 @@ Public Class frmGroupMaster
             Clear_Fields()
 
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
             MsgBox(ex.Message)
         Finally
             ' The connection is closed after every save; the State check above reopens it next

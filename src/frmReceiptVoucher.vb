@@ -66,7 +66,7 @@ Public Class frmReceiptVoucher
             MsgBox(ex.Message)
             ' The message is shown before the rollback. Finally closes the connection whether or
             ' not the delete committed.
-            trans.Rollback()
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
         Finally
             conn.Close()
             cmd.Dispose()
@@ -151,7 +151,7 @@ Public Class frmReceiptVoucher
 
 
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
             MsgBox(ex.Message)
         End Try
 

@@ -252,7 +252,7 @@ Public Class frmSaleInvoice
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
         Finally
             ' The connection is closed on both success and failure.
             conn.Close()
@@ -374,7 +374,7 @@ Public Class frmSaleInvoice
             End If
 
         Catch ex As Exception
-            Trans.Rollback()
+            If Trans IsNot Nothing AndAlso Trans.Connection IsNot Nothing Then Trans.Rollback()
 
             MsgBox(ex.Message)
 

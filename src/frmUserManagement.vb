@@ -332,7 +332,7 @@ Public Class frmUserManagement
             tran.Commit()
             saved = True
         Catch ex As Exception
-            tran.Rollback()
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
             MsgBox("Data not Saved Sucessfully." & vbCrLf & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
         Finally
             conn.Close()
@@ -819,7 +819,7 @@ Public Class frmUserManagement
             End If
             tran.Commit()
         Catch ex As Exception
-            tran.Rollback()
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
             MsgBox("Data not Saved Sucessfully.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
         Finally
             conn.Close()

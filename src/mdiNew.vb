@@ -299,7 +299,7 @@ Public Class mdiNew
             trans.Commit()
 
         Catch ex As Exception
-            trans.Rollback()
+            If trans IsNot Nothing AndAlso trans.Connection IsNot Nothing Then trans.Rollback()
             MsgBox(ex.Message)
         Finally
             conn.Close()
