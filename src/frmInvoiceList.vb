@@ -168,7 +168,7 @@ Public Class frmInvoiceList
                         If cell.Value.ToString().ToLower.Trim.Contains(Me.txtSearchInGrid.Text.ToString.ToLower.Trim) Then
                             Me.grd.ClearSelection()
                             Me.grd.FirstDisplayedScrollingRowIndex = row.Index
-                            Exit For 'coz only 1 cell is needed to match to mark teh row
+                            Exit Sub 'coz only 1 cell is needed to match to mark teh row
                         End If
                     End If
                 Next

@@ -266,7 +266,7 @@ Public Class frmRecordList
                         If c.Value.ToString.ToLower().Trim().Contains(txtSearchAssesse.Text.ToString.ToLower().Trim()) Then
                             grd.ClearSelection()
                             grd.FirstDisplayedScrollingRowIndex = r.Index
-                            Exit For
+                            Exit Sub
                         End If
                     End If
                 Next
