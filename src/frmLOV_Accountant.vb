@@ -212,6 +212,7 @@ Public Class frmLOV_Accountant
     End Sub
 
     Private Sub grd_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grd.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             GetResult()
         Else

@@ -234,6 +234,7 @@ Public Class frmLOV_Agents
     End Sub
 
     Private Sub grd_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grd.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             GetResult()
         Else

@@ -203,6 +203,7 @@ Public Class frmLOV_ChartedAccountant
     End Sub
 
     Private Sub grd_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grd.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             GetResult()
             Exit Sub

@@ -235,6 +235,7 @@ Public Class frmLOV_Course
     End Sub
 
     Private Sub grd_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grd.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             GetResult()
         Else

@@ -199,6 +199,7 @@ Public Class frmLOV_Employee
     End Sub
 
     Private Sub grd_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles grd.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         If LovSelectionType = enmLovType.SINGLES Then
             GetResult()
         Else

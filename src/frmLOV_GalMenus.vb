@@ -141,6 +141,7 @@ Public Class frmLOV_GalMenus
         SearchValues()
     End Sub
     Private Sub grd_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grd.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         GetResult()
     End Sub
 

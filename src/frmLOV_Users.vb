@@ -187,6 +187,7 @@ Public Class frmLOV_Users
         Me.Hide()
     End Sub
     Private Sub grd_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grd.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         If grd.CurrentRow Is Nothing Then Exit Sub
         GetResult()
     End Sub
