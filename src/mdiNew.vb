@@ -117,7 +117,7 @@ Public Class mdiNew
     End Sub
     Private Sub Open_Form(ByVal eTag As Integer)
         Dim strFormName As String
-        Dim slash_pos As Integer
+        Dim vTabNo As Integer
         Try
             sql = " SELECT * FROM MenuMaster Where MenuMasterID = " & eTag
             ds_fill = New DataSet
@@ -130,10 +130,10 @@ Public Class mdiNew
                     strFormName = m_ObjectName
                     strFormName = System.Reflection.Assembly.GetEntryAssembly.GetName.Name & "." & strFormName
                     frm = CType(System.Reflection.Assembly.GetEntryAssembly.CreateInstance(strFormName), Form)
-                    For slash_pos = 0 To tabForms.TabPages.Count - 1 Step 1
+                    For vTabNo = 0 To tabForms.TabPages.Count - 1 Step 1
                         If Not IsNothing(frm) Then
-                            If frm.Name = tabForms.TabPages(slash_pos).Name Then
-                                tabForms.TabPages(slash_pos).Select()
+                            If frm.Name = tabForms.TabPages(vTabNo).Name Then
+                                tabForms.TabPages(vTabNo).Select()
                                 Exit Sub
                             End If
                         End If
