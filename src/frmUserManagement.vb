@@ -766,6 +766,7 @@ Public Class frmUserManagement
 
     Private Sub UserWiseMenu_Save_Update(ByVal r As Integer)
         Dim k As Integer
+        Dim saved As Boolean = False
         Dim tran As SqlTransaction
         tran = Nothing
 
@@ -818,13 +819,21 @@ Public Class frmUserManagement
                 cc.ExecuteNonQuery_Conn(cmd, sql)
             End If
             tran.Commit()
+            saved = True
         Catch ex As Exception
             If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
-            MsgBox("Data not Saved Sucessfully.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
+            MsgBox("Data not Saved Sucessfully." & vbCrLf & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
         Finally
             conn.Close()
             cmd.Dispose()
         End Try
+        If Not saved Then
+            Dim c As Integer = grdUserWise.CurrentCell.ColumnIndex
+            Call GetMenuWiseUserPerData()
+            If r < grdUserWise.Rows.Count Then
+                grdUserWise.CurrentCell = grdUserWise.Item(c, r)
+            End If
+        End If
 
     End Sub
 End Class
