@@ -18,6 +18,7 @@ Public Class frmAdvanceTaxEntry
         txtID.Clear()
         txtPersonName.Clear()
         txtPanNo.Clear()
+        txtPanNo.Tag = Nothing
         txtCompanyName.Clear()
 
         txtCSale.Clear()
@@ -98,8 +99,7 @@ Public Class frmAdvanceTaxEntry
             ' txtID holds the current-year AdvanceTaxDetails SNo. It is 0 when the company has no
             ' row for this year, and the procedure is called with 0 in that case.
             cmd.Parameters.AddWithValue("@Sno", Val(txtID.Text))
-            ' CompanyID comes from txtPanNo.Tag, which only EditVoucher sets. Clear_Fields clears
-            ' Text only, so the Tag keeps the last loaded company.
+            ' CompanyID comes from txtPanNo.Tag, which only EditVoucher sets and Clear_Fields clears.
             cmd.Parameters.AddWithValue("@CompanyID", Val(txtPanNo.Tag))
             cmd.Parameters.AddWithValue("@YearID", CURRENT_FINYEAR_ID)
 

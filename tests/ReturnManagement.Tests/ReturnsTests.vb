@@ -167,6 +167,13 @@ Public Class ReturnsTests
             Harness.Invoke(f, "cmdSave_Click", Nothing, EventArgs.Empty)
             Assert.DoesNotContain("Data Saved Sucessfully.", h.Seen.Single)
             Assert.Equal(0, Harness.Scalar("SELECT COUNT(*) FROM AdvanceTaxDetails WHERE CompanyID = " & c))
+            ' A new row's save clears the form, and what is typed next is no second row for the company.
+            f.txtQ1Date.Text = "06/06/" & Date.Today.Year : f.txtQ2Date.Text = "09/09/" & Date.Today.Year
+            f.txtQ3Date.Text = "12/12/" & Date.Today.Year : f.txtQ4Date.Text = "03/03/" & Date.Today.Year
+            Harness.Invoke(f, "cmdSave_Click", Nothing, EventArgs.Empty)
+            f.txtCAdvanceTax.Text = "2000"
+            Harness.Invoke(f, "cmdSave_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(1, Harness.Scalar("SELECT COUNT(*) FROM AdvanceTaxDetails WHERE CompanyID = " & c))
 
             SaveAdvanceTax(c, "10000", "1500")
             Dim g As New frmAdvanceTaxEntry : g.Show()
