@@ -224,6 +224,7 @@ Public Class frmLOV_Accountant
     ''' Val. The new row's number is the row count after Add, so numbering starts at 1.
     ''' </summary>
     Private Sub GetDataInFinalGrid()
+        If grd.CurrentRow Is Nothing Then Exit Sub
         Dim I As Integer
         For I = 0 To grdDetail.Rows.Count - 1
             If Val(grdDetail.Item(2, I).Value) = Val(grd.Item(2, grd.CurrentRow.Index).Value) Then

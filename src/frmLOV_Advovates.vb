@@ -194,6 +194,7 @@ Public Class frmLOV_Advovates
     End Sub
 
     Private Sub GetDataInFinalGrid()
+        If grd.CurrentRow Is Nothing Then Exit Sub
         For dRow As Integer = 0 To grdDetail.Rows.Count - 1
             If Val(grdDetail.Item(grdEnum.ID, dRow).Value) = Val(grd.Item(grdEnum.ID, grd.CurrentRow.Index).Value) Then
                 Exit Sub

@@ -174,6 +174,7 @@ Public Class frmLOV_BankMaster
         End If
     End Sub
     Private Sub GetDataInFinalGrid()
+        If grd.CurrentRow Is Nothing Then Exit Sub
         For I = 0 To grdDetail.Rows.Count - 1
             If Val(grdDetail.Item(grdEnum.ID, I).Value) = Val(grd.Item(grdEnum.ID, grd.CurrentRow.Index).Value) Then
                 Exit Sub 'Agar Same Name pahle self chala gya to dubara add Nahi hoga

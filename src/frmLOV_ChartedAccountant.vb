@@ -213,6 +213,7 @@ Public Class frmLOV_ChartedAccountant
     End Sub
 
     Private Sub GetDataInFinalGrid()
+        If grd.CurrentRow Is Nothing Then Exit Sub
         Dim I As Integer
         For I = 0 To grdDetail.Rows.Count - 1
             If Val(grdDetail.Item(grdEnum.ID, I).Value) = Val(grd.Item(grdEnum.ID, grd.CurrentRow.Index).Value) Then

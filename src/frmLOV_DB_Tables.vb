@@ -176,6 +176,7 @@ Public Class frmLOV_DB_Tables
     End Sub
 
     Private Sub GetDataInFinalGrid()
+        If grd.CurrentRow Is Nothing Then Exit Sub
         For I As Integer = 0 To grdDetail.Rows.Count - 1
             ' A name already in the final grid is ignored, so each table appears once.
             If grdDetail.Item(1, I).Value = grd.Item(1, grd.CurrentRow.Index).Value Then

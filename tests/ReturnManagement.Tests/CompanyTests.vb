@@ -296,7 +296,12 @@ Public Class CompanyTests
             g.grd.CurrentCell = g.grd(1, 0) : Harness.Invoke(g, "GetDataInFinalGrid") : Harness.Invoke(g, "GetDataInFinalGrid")
             Harness.Invoke(g, "GetResult")
             Assert.Equal({"'" & grp & "'", "'Grp7 " & Key & "'"}, {g.propID, g.propGroupName})
-            f.Close()
+            ' Space in a multiple pick whose search found nothing adds no row.
+            Dim b As New frmLOV_BankMaster With {.LovSelectionType = frmLOV_BankMaster.enmLovType.MULTIPLE} : b.Show()
+            b.txtAgent.Text = "None " & Key : b.SearchValues()
+            Harness.Invoke(b, "grd_KeyDown", b.grd, New KeyEventArgs(Keys.Space))
+            Assert.Equal(0, b.grdDetail.Rows.Count)
+            f.Close() : b.Close()
         End Using
     End Sub
 End Class
