@@ -16,7 +16,7 @@ Public Class frmScanDocuments
             Next
             MsgBox("Done")
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
